@@ -1,0 +1,135 @@
+Option Compare Text
+Imports Excel = Microsoft.Office.Interop.Excel
+
+Public Class Dialog_gruppi
+
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.Close()
+    End Sub
+
+
+    ''' <summary>
+    ''' Fills the grid with one row per load case and one column per group, after the load-name
+    ''' column.
+    ''' </summary>
+    Public Sub carica_tabella()
+
+        Dim nCarichi As Integer
+        Dim nGruppi As Integer
+
+        nCarichi = Main.DataSet_archivio_carichi.Tables(0).Rows.Count
+
+        nGruppi = Main.DataSet_archivio_gruppi.Tables(0).Columns.Count
+
+        DataGridView_gruppi.ColumnCount = nGruppi + 1
+
+        For j = 1 To nGruppi
+
+            ' Row 0 of the groups table holds the group names, so grid column j shows group j-1.
+            DataGridView_gruppi.Columns(j).Name = Main.DataSet_archivio_gruppi.Tables(0).Rows(0).Item(j - 1)
+            DataGridView_gruppi.Columns(j).SortMode = DataGridViewColumnSortMode.NotSortable
+            DataGridView_gruppi.Columns(j).ReadOnly = True
+            DataGridView_gruppi.Columns(j).Resizable = DataGridViewTriState.NotSet
+            DataGridView_gruppi.Columns(j).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+
+        Next
+
+        DataGridView_gruppi.Rows.Clear()
+
+
+        ' One row fewer than the load cases; with the grid's editable new row this gives nCarichi
+        ' rows in all.
+        For k = 1 To nCarichi - 1
+
+            DataGridView_gruppi.Rows.Add()
+
+        Next
+
+
+        For j = 1 To nGruppi
+
+
+            For i = 1 To nCarichi
+
+                DataGridView_gruppi.Item(0, i - 1).Value = Main.DataSet_archivio_carichi.Tables(0).Rows(i - 1).Item(0)
+
+                ' Rows 1 onward of the groups tables line up with load row i-1; 1 marks
+                ' membership.
+                If Main.DataSet_archivio_gruppi.Tables(0).Rows(i).Item(j - 1) = 1 Then
+
+                    DataGridView_gruppi.Item(j, i - 1).Value = Main.DataSet_archivio_gruppi.Tables(1).Rows(i).Item(j - 1)
+
+                Else
+
+                    DataGridView_gruppi.Item(j, i - 1).Value = "-"
+
+                End If
+
+            Next
+
+        Next
+
+    End Sub
+
+    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
+
+
+        Dim oExcel As New Excel.Application
+        Dim oBook As Excel.Workbook
+        Dim oSheet As Excel.Worksheet
+        Dim numCarichi As Integer
+
+        oExcel.Visible = False
+        oExcel.Workbooks.Add()
+
+        If oExcel Is Nothing Then
+
+            MsgBox("Excel non installato!!", , "Errore")
+
+        Else
+
+            oBook = oExcel.ActiveWorkbook
+
+            ' Excel refuses to delete a workbook's last sheet, so this stops at one.
+            While (oExcel.Worksheets.Count <> 1)
+
+                oExcel.Worksheets(1).Delete()
+
+            End While
+
+            ' Adds a fresh sheet, then deletes the old one.
+            oExcel.Worksheets.Add()
+            oExcel.Worksheets(1).Delete()
+
+
+            numCarichi = 1
+
+
+            If oExcel.Worksheets.Count < numCarichi Then
+                For i As Integer = 1 To numCarichi - oExcel.Worksheets.Count
+                    oExcel.Worksheets.Add()
+                Next
+            End If
+
+            Dim aaa As Integer = 1
+
+
+            oExcel.Worksheets(aaa).Select()
+
+            oSheet = oExcel.ActiveSheet
+
+            Dialog_Export_Excel.excel_tabella_gruppi(oSheet)
+
+            oExcel.DisplayAlerts = False
+
+            oExcel.DisplayAlerts = True
+            ' Shown only after the table is written.
+            oExcel.Visible = True
+
+
+        End If
+
+    End Sub
+
+End Class
