@@ -1,7 +1,7 @@
 Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
-    Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' All four window slots get the same value before the first layout pass.
         finestre(0) = 2
         finestre(1) = 2
@@ -18,7 +18,7 @@ Partial Public Class Main
     ''' <summary>
     ''' The layout is recomputed on every resize so the windows follow the form's size.
     ''' </summary>
-    Private Sub Main_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Main_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         gestione_finestre()
     End Sub
 

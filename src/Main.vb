@@ -95,11 +95,10 @@ Partial Public Class Main
     Private myPageAlreadySetUp As Boolean
 
     ''' <summary>
-    ''' Dim at class level makes this field Private. It is declared without bounds, so the array is
-    ''' Nothing until ReDim or an assignment gives it storage. Reading its Length or an element
-    ''' before then throws NullReferenceException.
+    ''' Dim at class level makes this field Private. It holds one state for each of the four
+    ''' panels (carichi, origini, gruppi, vincoli), all 0 until Main_Load sets them.
     ''' </summary>
-    Dim finestre() As Integer
+    Dim finestre(3) As Integer
 
     ''' <summary>
     ''' An Integer field starts at 0, so any code that reads it before the first assignment sees 0.

@@ -199,7 +199,7 @@ Partial Public Class Main
     End Sub
 
     Private Sub TabellaindiciToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabellaindiciToolStripMenuItem.Click
-        Tabella_indici_combinazione()
+        IndiciDiCombinazioneToolStripMenuItem1_Click(sender, e)
     End Sub
     Private Sub SommarioToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SommarioToolStripMenuItem.Click
 

@@ -221,4 +221,139 @@ Module Module_Export_Word
 
     End Sub
 
+    ''' <summary>
+    ''' Crea la relazione in Word: il titolo del progetto ("Senza Titolo" se manca), poi un capitolo
+    ''' per ogni voce spuntata in Dialog_Export_Word: le tabelle di input come le legge l'esportazione
+    ''' in Excel e le tabelle delle combinazioni di Dialog_Combinazioni dopo il riempimento
+    ''' corrispondente. Word viene reso visibile alla fine.
+    ''' </summary>
+    Sub Crea_file_word()
+        Dim oWord As New Microsoft.Office.Interop.Word.Application
+        Dim oDoc As Microsoft.Office.Interop.Word.Document
+        Dim oPara1 As Microsoft.Office.Interop.Word.Paragraph
+        Dim titolo As String = "Senza Titolo"
+        Dim nomi_output() As String = {"Indici di combinazione", "Combinazioni algebriche", "Combinazioni numeriche"}
+        Dim totale_step As Integer = 0
+        Dim n_step As Integer = 0
+        Dim griglia As DataGridView = Nothing
+        Dim nome As String = ""
+
+        carica_selezionati()
+
+        oWord.Visible = False
+        oDoc = oWord.Documents.Add()
+        oPara1 = oDoc.Paragraphs.Add()
+
+        If Main.DataSet_archivio_dati.Tables(0).Rows.Count > 0 Then
+            If Main.DataSet_archivio_dati.Tables(0).Rows(0).Item(5) <> "" Then titolo = Main.DataSet_archivio_dati.Tables(0).Rows(0).Item(5)
+        End If
+        inserisci_testo_simbolo(oDoc, oPara1, titolo)
+        inserisci_paragrafo(oDoc, oPara1)
+
+        For i = 1 To 5
+            If i_input_w_1(i - 1) = 2 Then totale_step += 1
+        Next
+        For i = 1 To 3
+            For j = 1 To 8
+                If i_output_w_2(i - 1, j - 1) = 2 Then totale_step += 1
+            Next
+        Next
+        If totale_step > 0 Then Dialog_progressive_bar.Show()
+
+        '---- capitoli dei dati di input
+        For i = 1 To 5
+            If i_input_w_1(i - 1) = 2 Then
+                If i = 1 Then
+                    Dialog_Load.carica_tabella()
+                    griglia = Dialog_Load.DataGridView_carichi
+                    nome = "Carichi"
+                ElseIf i = 2 Then
+                    Dialog_origini.carica_tabella()
+                    griglia = Dialog_origini.DataGridView_origini
+                    nome = "Origini"
+                ElseIf i = 3 Then
+                    Dialog_gruppi.carica_tabella()
+                    griglia = Dialog_gruppi.DataGridView_gruppi
+                    nome = "Gruppi"
+                ElseIf i = 4 Then
+                    Dialog_vincoli.carica_tabella()
+                    griglia = Dialog_vincoli.DataGridView_vincoli
+                    nome = "Vincoli"
+                Else
+                    Dialog_Analisi.carica_tabella()
+                    griglia = Dialog_Analisi.DataGridView_Analisi_Attive
+                    nome = "Analisi"
+                End If
+                inserisci_capitolo(oDoc, oPara1, nome, griglia)
+                n_step += 1
+                dialog_progressive(totale_step, n_step, nome)
+            End If
+        Next
+
+        '---- capitoli delle combinazioni: indici, simboli, valori per ogni stato limite
+        For i = 1 To 3
+            For j = 1 To 8
+                If i_output_w_2(i - 1, j - 1) = 2 Then
+                    If i = 1 Then
+                        Tabella_base_combinazione()
+                    ElseIf i = 2 Then
+                        Tabella_simboli_combinazione()
+                    Else
+                        Tabella_valori_combinazione()
+                    End If
+                    griglia = Dialog_Combinazioni.TabControl1.TabPages(j - 1).Controls(0)
+                    nome = nomi_output(i - 1) & " - " & Dialog_Combinazioni.TabControl1.TabPages(j - 1).Text
+                    inserisci_capitolo(oDoc, oPara1, nome, griglia)
+                    If i = 2 Then
+                        inserisci_testo_simbolo(oDoc, oPara1, "γ")
+                        inserisci_testo_pedice(oDoc, oPara1, "max")
+                        inserisci_testo_simbolo(oDoc, oPara1, ", γ")
+                        inserisci_testo_pedice(oDoc, oPara1, "min")
+                        inserisci_testo_simbolo(oDoc, oPara1, ": coefficienti parziali sfavorevole e favorevole; ψ")
+                        inserisci_testo_pedice(oDoc, oPara1, "0, 1, 2")
+                        inserisci_testo_simbolo(oDoc, oPara1, ": coefficienti di combinazione")
+                        inserisci_paragrafo(oDoc, oPara1)
+                    End If
+                    n_step += 1
+                    dialog_progressive(totale_step, n_step, nome)
+                End If
+            Next
+        Next
+
+        If totale_step > 0 Then Dialog_progressive_bar.Close()
+        oWord.Visible = True
+    End Sub
+
+    ''' <summary>
+    ''' Scrive il titolo del capitolo e la tabella della griglia: una riga di intestazione (bordo
+    ''' inferiore doppio) e una riga per ogni riga della griglia, con tutte le celle bordate.
+    ''' </summary>
+    Sub inserisci_capitolo(ByVal oDoc As Microsoft.Office.Interop.Word.Document, ByVal oPara1 As Microsoft.Office.Interop.Word.Paragraph,
+                           ByVal nome As String, ByVal griglia As DataGridView)
+        Dim oTable As Microsoft.Office.Interop.Word.Table
+        Dim n_righe As Integer = griglia.Rows.Count
+        Dim n_col As Integer = griglia.Columns.Count
+        Dim valore As Object
+
+        inserisci_paragrafo(oDoc, oPara1)
+        inserisci_testo_simbolo(oDoc, oPara1, nome)
+        inserisci_paragrafo(oDoc, oPara1)
+
+        oTable = oDoc.Tables.Add(oDoc.Application.Selection.Range, n_righe + 1, n_col)
+        For c = 1 To n_col
+            oTable.Cell(1, c).Range.Text = griglia.Columns(c - 1).HeaderText
+            contorni_celle(oTable.Cell(1, c), 1)
+        Next
+        For r = 1 To n_righe
+            For c = 1 To n_col
+                valore = griglia.Item(c - 1, r - 1).Value
+                ' Le caselle di spunta (analisi attive) sono scritte come Sì / No.
+                If TypeOf valore Is Boolean Then valore = If(valore, "Sì", "No")
+                oTable.Cell(r + 1, c).Range.Text = CStr(valore)
+                contorni_celle(oTable.Cell(r + 1, c), 2)
+            Next
+        Next
+        oDoc.Application.Selection.EndKey(Unit:=WdUnits.wdStory)
+    End Sub
+
 End Module
