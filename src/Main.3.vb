@@ -48,9 +48,9 @@ Partial Public Class Main
         DataGridView_carichi.Rows.Remove(DataGridView_carichi.CurrentRow)
 
         ' One position addresses the load in every archive: row k of the load table, row k+1 of
-        ' the origin table (row 0 there holds the origin names), row and column k of the square
-        ' constraint matrix, and row k of both group tables. Removing it from one table and not
-        ' the others would put every later load out of step.
+        ' the origin table and of both group tables (row 0 there holds the names), and row and
+        ' column k of the square constraint matrix. Removing it from one table and not the others
+        ' would put every later load out of step.
         DataSet_archivio_carichi.Tables(0).Rows.RemoveAt(index1)
         'Origine
         DataSet_archivio_origine.Tables(0).Rows.RemoveAt(index1 + 1)
@@ -60,8 +60,8 @@ Partial Public Class Main
         DataSet_archivio_vincoli.Tables(0).Columns.RemoveAt(index1)
 
         'Gruppi
-        DataSet_archivio_gruppi.Tables(0).Rows.RemoveAt(index1)
-        DataSet_archivio_gruppi.Tables(1).Rows.RemoveAt(index1)
+        DataSet_archivio_gruppi.Tables(0).Rows.RemoveAt(index1 + 1)
+        DataSet_archivio_gruppi.Tables(1).Rows.RemoveAt(index1 + 1)
 
         n_row_c = DataSet_archivio_carichi.Tables(0).Rows.Count
         ' Column 0 of the origin table holds the load name, so origins are columns 1 to Count-1.
@@ -364,9 +364,10 @@ residuo:
         index = DataGridView_gruppi.CurrentRow.Index
 
         DataGridView_gruppi.Rows.Remove(DataGridView_gruppi.CurrentRow)
-        ' Groups are columns of the first group table and rows of the analysis table. Both are
+        ' Groups are columns of both group tables and rows of the analysis table. All are
         ' removed at the same position to keep them aligned.
         DataSet_archivio_gruppi.Tables(0).Columns.RemoveAt(index)
+        DataSet_archivio_gruppi.Tables(1).Columns.RemoveAt(index)
         DataSet_archivio_analisi.Tables(0).Rows.RemoveAt(index)
 
 

@@ -477,6 +477,12 @@ Partial Class Main
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NuovoToolStripButton, Me.ApriToolStripButton, Me.SalvaToolStripButton, Me.StampaToolStripButton, Me.ToolStripMenuItem1, Me.toolStripSeparator, Me.ToolStripButton2, Me.ToolStripButton3, Me.ToolStripButton4, Me.ToolStripButton5, Me.ToolStripButton1, Me.ToolStripSeparator6, Me.ToolStripButton8, Me.ToolStripButton6, Me.ToolStripButton7, Me.ToolStripSeparator8, Me.ToolStripButton9, Me.ToolStripButton10, Me.ToolStripButton12, Me.ToolStripButton11})
         Me.ToolStrip1.Name = "ToolStrip1"
         '
+        'ToolStripMenuItem1
+        '
+        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
+        Me.ToolStripMenuItem1.Text = "Anteprima"
+        Me.ToolStripMenuItem1.ToolTipText = "Anteprima di stampa"
+        '
         'NuovoToolStripButton
         '
         Me.NuovoToolStripButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
@@ -620,10 +626,10 @@ Partial Class Main
         'Panel3
         '
         Me.Panel3.BackColor = System.Drawing.SystemColors.ControlLight
+        Me.Panel3.Size = New System.Drawing.Size(782, 30)
         Me.Panel3.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label8, Me.Button1, Me.Button2, Me.Button3, Me.Button4, Me.Button5, Me.Button101, Me.Button102, Me.Button103})
         Me.Panel3.Dock = System.Windows.Forms.DockStyle.Top
         Me.Panel3.Name = "Panel3"
-        Me.Panel3.Size = New System.Drawing.Size(782, 30)
         '
         'Label8
         '
@@ -670,24 +676,21 @@ Partial Class Main
         '
         'Button101
         '
-        Me.Button101.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button101.Location = New System.Drawing.Point(700, 3)
+        Me.Button101.Location = New System.Drawing.Point(600, 3)
         Me.Button101.Name = "Button101"
         Me.Button101.Size = New System.Drawing.Size(24, 23)
         Me.Button101.Text = "+"
         '
         'Button102
         '
-        Me.Button102.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button102.Location = New System.Drawing.Point(726, 3)
+        Me.Button102.Location = New System.Drawing.Point(626, 3)
         Me.Button102.Name = "Button102"
         Me.Button102.Size = New System.Drawing.Size(24, 23)
         Me.Button102.Text = "-"
         '
         'Button103
         '
-        Me.Button103.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button103.Location = New System.Drawing.Point(752, 3)
+        Me.Button103.Location = New System.Drawing.Point(652, 3)
         Me.Button103.Name = "Button103"
         Me.Button103.Size = New System.Drawing.Size(24, 23)
         Me.Button103.Text = "="
@@ -761,10 +764,10 @@ Partial Class Main
         'Panel5
         '
         Me.Panel5.BackColor = System.Drawing.SystemColors.ControlLight
+        Me.Panel5.Size = New System.Drawing.Size(782, 30)
         Me.Panel5.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label10, Me.Button6, Me.Button7, Me.Button8, Me.Button13, Me.Button9, Me.Button111, Me.Button112, Me.Button113})
         Me.Panel5.Dock = System.Windows.Forms.DockStyle.Top
         Me.Panel5.Name = "Panel5"
-        Me.Panel5.Size = New System.Drawing.Size(782, 30)
         '
         'Label10
         '
@@ -811,24 +814,21 @@ Partial Class Main
         '
         'Button111
         '
-        Me.Button111.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button111.Location = New System.Drawing.Point(700, 3)
+        Me.Button111.Location = New System.Drawing.Point(600, 3)
         Me.Button111.Name = "Button111"
         Me.Button111.Size = New System.Drawing.Size(24, 23)
         Me.Button111.Text = "+"
         '
         'Button112
         '
-        Me.Button112.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button112.Location = New System.Drawing.Point(726, 3)
+        Me.Button112.Location = New System.Drawing.Point(626, 3)
         Me.Button112.Name = "Button112"
         Me.Button112.Size = New System.Drawing.Size(24, 23)
         Me.Button112.Text = "-"
         '
         'Button113
         '
-        Me.Button113.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button113.Location = New System.Drawing.Point(752, 3)
+        Me.Button113.Location = New System.Drawing.Point(652, 3)
         Me.Button113.Name = "Button113"
         Me.Button113.Size = New System.Drawing.Size(24, 23)
         Me.Button113.Text = "="
@@ -878,10 +878,10 @@ Partial Class Main
         'Panel7
         '
         Me.Panel7.BackColor = System.Drawing.SystemColors.ControlLight
+        Me.Panel7.Size = New System.Drawing.Size(782, 30)
         Me.Panel7.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label11, Me.Button10, Me.Button11, Me.Button12, Me.Button16, Me.Button15, Me.Button121, Me.Button122, Me.Button123})
         Me.Panel7.Dock = System.Windows.Forms.DockStyle.Top
         Me.Panel7.Name = "Panel7"
-        Me.Panel7.Size = New System.Drawing.Size(782, 30)
         '
         'Label11
         '
@@ -928,24 +928,21 @@ Partial Class Main
         '
         'Button121
         '
-        Me.Button121.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button121.Location = New System.Drawing.Point(700, 3)
+        Me.Button121.Location = New System.Drawing.Point(600, 3)
         Me.Button121.Name = "Button121"
         Me.Button121.Size = New System.Drawing.Size(24, 23)
         Me.Button121.Text = "+"
         '
         'Button122
         '
-        Me.Button122.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button122.Location = New System.Drawing.Point(726, 3)
+        Me.Button122.Location = New System.Drawing.Point(626, 3)
         Me.Button122.Name = "Button122"
         Me.Button122.Size = New System.Drawing.Size(24, 23)
         Me.Button122.Text = "-"
         '
         'Button123
         '
-        Me.Button123.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button123.Location = New System.Drawing.Point(752, 3)
+        Me.Button123.Location = New System.Drawing.Point(652, 3)
         Me.Button123.Name = "Button123"
         Me.Button123.Size = New System.Drawing.Size(24, 23)
         Me.Button123.Text = "="
@@ -995,10 +992,10 @@ Partial Class Main
         'Panel9
         '
         Me.Panel9.BackColor = System.Drawing.SystemColors.ControlLight
+        Me.Panel9.Size = New System.Drawing.Size(782, 30)
         Me.Panel9.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label12, Me.Button14, Me.Button131, Me.Button132, Me.Button133})
         Me.Panel9.Dock = System.Windows.Forms.DockStyle.Top
         Me.Panel9.Name = "Panel9"
-        Me.Panel9.Size = New System.Drawing.Size(782, 30)
         '
         'Label12
         '
@@ -1017,24 +1014,21 @@ Partial Class Main
         '
         'Button131
         '
-        Me.Button131.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button131.Location = New System.Drawing.Point(700, 3)
+        Me.Button131.Location = New System.Drawing.Point(600, 3)
         Me.Button131.Name = "Button131"
         Me.Button131.Size = New System.Drawing.Size(24, 23)
         Me.Button131.Text = "+"
         '
         'Button132
         '
-        Me.Button132.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button132.Location = New System.Drawing.Point(726, 3)
+        Me.Button132.Location = New System.Drawing.Point(626, 3)
         Me.Button132.Name = "Button132"
         Me.Button132.Size = New System.Drawing.Size(24, 23)
         Me.Button132.Text = "-"
         '
         'Button133
         '
-        Me.Button133.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button133.Location = New System.Drawing.Point(752, 3)
+        Me.Button133.Location = New System.Drawing.Point(652, 3)
         Me.Button133.Name = "Button133"
         Me.Button133.Size = New System.Drawing.Size(24, 23)
         Me.Button133.Text = "="

@@ -2,63 +2,68 @@ Option Compare Text
 
 Module Module_Applicazioni
     Public Sub sposta_riga_elemento(ByVal riga_origine As Integer, ByVal riga_destinazione As Integer, ByVal tabella As DataSet) ' scambia la riga di origine con la riga di destinazione
+        ' Every table of the set is swapped, so the group coefficients (Tables(1)) follow the flags.
+        For Each tavola As DataTable In tabella.Tables
 
-        Dim num_colonne = tabella.Tables(0).Columns.Count
-        Dim num_righe = tabella.Tables(0).Rows.Count
+            Dim num_colonne = tavola.Columns.Count
+            Dim num_righe = tavola.Rows.Count
 
-        ' A destination of -1, meaning no selection, leaves the table unchanged.
-        If riga_destinazione = -1 Then
+            ' A destination of -1, meaning no selection, leaves the table unchanged.
+            If riga_destinazione = -1 Then
 
-        ElseIf riga_destinazione > num_righe Then
+            ElseIf riga_destinazione > num_righe Then
 
-        Else
+            Else
 
 
-            ' Both rows are copied out before anything is written back. Writing directly would
-            ' overwrite one row before it is read.
-            Dim buffer(num_colonne, 2) As Object
-            For i = 1 To num_colonne  ' memorizza riga di origine e di destinazione
-                buffer(i - 1, 0) = tabella.Tables(0).Rows(riga_origine)(i - 1)
+                ' Both rows are copied out before anything is written back. Writing directly would
+                ' overwrite one row before it is read.
+                Dim buffer(num_colonne, 2) As Object
+                For i = 1 To num_colonne  ' memorizza riga di origine e di destinazione
+                    buffer(i - 1, 0) = tavola.Rows(riga_origine)(i - 1)
 
-                buffer(i - 1, 1) = tabella.Tables(0).Rows(riga_destinazione)(i - 1)
-            Next
+                    buffer(i - 1, 1) = tavola.Rows(riga_destinazione)(i - 1)
+                Next
 
-            For i = 1 To num_colonne
-                tabella.Tables(0).Rows(riga_destinazione)(i - 1) = buffer(i - 1, 0)
-                tabella.Tables(0).Rows(riga_origine)(i - 1) = buffer(i - 1, 1)
-            Next
+                For i = 1 To num_colonne
+                    tavola.Rows(riga_destinazione)(i - 1) = buffer(i - 1, 0)
+                    tavola.Rows(riga_origine)(i - 1) = buffer(i - 1, 1)
+                Next
 
-        End If 'controllo 1 e 2
+            End If 'controllo 1 e 2
+        Next
 
     End Sub
 
     Public Sub sposta_colonna_elemento(ByVal colonna_origine As Integer, ByVal colonna_destinazione As Integer, ByVal tabella As DataSet) ' scambia la colonna di origine con la colonna di destinazione
+        For Each tavola As DataTable In tabella.Tables
 
-        Dim num_colonne = tabella.Tables(0).Columns.Count
-        Dim num_righe = tabella.Tables(0).Rows.Count
+            Dim num_colonne = tavola.Columns.Count
+            Dim num_righe = tavola.Rows.Count
 
-        If colonna_destinazione = -1 Then
+            If colonna_destinazione = -1 Then
 
-        ElseIf colonna_destinazione > num_righe Then
+            ElseIf colonna_destinazione >= num_colonne Then
 
-        Else
+            Else
 
 
-            ' Every row's value in both columns is saved before the swap, for the same reason as
-            ' the row swap above.
-            Dim buffer(num_righe, 2) As Object
-            For i = 1 To num_righe  ' memorizza colonna di origine e di destinazione
-                buffer(i - 1, 0) = tabella.Tables(0).Rows(i - 1)(colonna_origine)
+                ' Every row's value in both columns is saved before the swap, for the same reason as
+                ' the row swap above.
+                Dim buffer(num_righe, 2) As Object
+                For i = 1 To num_righe  ' memorizza colonna di origine e di destinazione
+                    buffer(i - 1, 0) = tavola.Rows(i - 1)(colonna_origine)
 
-                buffer(i - 1, 1) = tabella.Tables(0).Rows(i - 1)(colonna_destinazione)
-            Next
+                    buffer(i - 1, 1) = tavola.Rows(i - 1)(colonna_destinazione)
+                Next
 
-            For i = 1 To num_righe
-                tabella.Tables(0).Rows(i - 1)(colonna_destinazione) = buffer(i - 1, 0)
-                tabella.Tables(0).Rows(i - 1)(colonna_origine) = buffer(i - 1, 1)
-            Next
+                For i = 1 To num_righe
+                    tavola.Rows(i - 1)(colonna_destinazione) = buffer(i - 1, 0)
+                    tavola.Rows(i - 1)(colonna_origine) = buffer(i - 1, 1)
+                Next
 
-        End If 'controllo 1 e 2
+            End If 'controllo 1 e 2
+        Next
 
     End Sub
 
@@ -127,11 +132,11 @@ Module Module_Applicazioni
     End Sub
 
     Public Sub sposta_origine_giu(ByVal num_load)
-        Dim num_carichi = Main.DataSet_archivio_carichi.Tables(0).Rows.Count
+        Dim num_origini = Main.DataSet_archivio_origine.Tables(0).Columns.Count
 
         If num_load = -1 Then
 
-        ElseIf num_load = num_carichi - 1 Then
+        ElseIf num_load = num_origini - 1 Then
 
         ElseIf num_load = -1 Then
 
@@ -161,7 +166,7 @@ Module Module_Applicazioni
     End Sub
 
     Public Sub sposta_gruppo_giu(ByVal num_load)
-        Dim num_gruppi = Main.DataSet_archivio_gruppi.Tables(0).Rows.Count
+        Dim num_gruppi = Main.DataSet_archivio_gruppi.Tables(0).Columns.Count
 
         If num_load = -1 Then
 

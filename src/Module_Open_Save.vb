@@ -267,6 +267,21 @@ Module Module_Open_Save
             End If
         Loop
 
+        'individua la stringa '---Dati:'
+        stringa = reader.ReadLine
+        Do Until stringa = "---Dati:"
+            stringa = reader.ReadLine
+        Loop
+
+        Do Until stringa = "---End Dati"
+            stringa = reader.ReadLine
+            If stringa <> "---End Dati" Then
+                If stringa <> "" Then
+                    aggiungi_dati(stringa)
+                End If
+            End If
+        Loop
+
         specchia_vincoli()
         Module_Applicazioni.aggiorna_tabelle()
         Module_COMB.Numero_combinazioni()

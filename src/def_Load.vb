@@ -293,6 +293,7 @@ ciao:
             ii = (Main.DataSet_archivio_origine.Tables(0).Columns.Count)
             For j = 1 To l
                 Main.DataSet_archivio_gruppi.Tables(0).Rows(ncarico).Item(j - 1) = 0
+                Main.DataSet_archivio_gruppi.Tables(1).Rows(ncarico).Item(j - 1) = 0
             Next
             'Matrice origine
             For jj = 1 To ii

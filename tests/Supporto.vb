@@ -14,6 +14,7 @@ Public Module Supporto
     Private ponte As Control
     Private ReadOnly coda As New Queue(Of Action(Of Form))
     Private ultimo As Form
+    Private errore_risposta As Exception
     Private WithEvents orologio As Windows.Forms.Timer
     ''' <summary>The texts of the message boxes shown since the last Nuovo_progetto.</summary>
     Public ReadOnly Messaggi As New List(Of String)
@@ -61,6 +62,8 @@ Public Module Supporto
                                            End Try
                                        End Sub))
         coda.Clear()
+        If errore Is Nothing Then errore = errore_risposta
+        errore_risposta = Nothing
         If errore IsNot Nothing Then Throw New Exception(errore.Message, errore)
     End Sub
 
@@ -95,7 +98,16 @@ Public Module Supporto
         AddHandler aperto.VisibleChanged, Sub(s, a) If ultimo Is s Then ultimo = Nothing
         Dim testo = aperto.GetType().GetProperty("UIAMessage", BindingFlags.NonPublic Or BindingFlags.Instance)
         If testo IsNot Nothing Then Messaggi.Add(testo.GetValue(aperto))
-        coda.Dequeue()(aperto)
+        ' Run outside the tick, so that the timer goes on answering the dialogs that the action opens.
+        Dim azione = coda.Dequeue()
+        ponte.BeginInvoke(New MethodInvoker(Sub()
+                                                Try
+                                                    azione(aperto)
+                                                Catch ex As Exception
+                                                    errore_risposta = ex
+                                                    aperto.DialogResult = DialogResult.Cancel
+                                                End Try
+                                            End Sub))
     End Sub
 
     ''' <summary>Starts a new, empty project through Nuovo (answering its question).</summary>
