@@ -38,9 +38,8 @@ Public Class Dialog_gruppi
         DataGridView_gruppi.Rows.Clear()
 
 
-        ' One row fewer than the load cases; with the grid's editable new row this gives nCarichi
-        ' rows in all.
-        For k = 1 To nCarichi - 1
+        ' One row for each load case.
+        For k = 1 To nCarichi
 
             DataGridView_gruppi.Rows.Add()
 
