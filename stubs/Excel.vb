@@ -98,7 +98,7 @@ Namespace Microsoft.Office.Interop.Excel
             IO.Directory.CreateDirectory(cartella)
             For Each foglio In fogli.Elenco
                 Dim percorso = IO.Path.Combine(cartella, Name & "_" & foglio.Name & ".tsv")
-                IO.File.WriteAllText(percorso, foglio.Testo(), Text.Encoding.UTF8)
+                IO.File.WriteAllText(percorso, foglio.Testo(), New Text.UTF8Encoding(False))
                 Console.WriteLine(percorso)
             Next
         End Sub

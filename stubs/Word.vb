@@ -129,7 +129,7 @@ Namespace Microsoft.Office.Interop.Word
             If String.IsNullOrEmpty(cartella) Then cartella = IO.Path.GetTempPath()
             IO.Directory.CreateDirectory(cartella)
             Dim percorso = IO.Path.Combine(cartella, Name & ".txt")
-            IO.File.WriteAllText(percorso, Testo(), Text.Encoding.UTF8)
+            IO.File.WriteAllText(percorso, Testo(), New Text.UTF8Encoding(False))
             Console.WriteLine(percorso)
         End Sub
     End Class
