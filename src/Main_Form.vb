@@ -204,8 +204,13 @@ Partial Public Class Main
     Private Sub SommarioToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SommarioToolStripMenuItem.Click
 
         ' The path is relative to the executable's folder. Process.Start throws if the file is
-        ' missing.
-        System.Diagnostics.Process.Start(My.Application.Info.DirectoryPath + "\Manuale\COMB_Manuale_uso.pdf")
+        ' missing. Under Mono a document opens only through the desktop's opener (xdg-open).
+        Dim manuale As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Manuale", "COMB_Manuale_uso.pdf")
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", """" & manuale & """")
+        Else
+            System.Diagnostics.Process.Start(manuale)
+        End If
 
     End Sub
 
