@@ -6,12 +6,21 @@ Option Compare Text
 ''' </summary>
 Public Class Dialog_Print_Preview
 
+    ''' <summary>
+    ''' The document's own print controller: the preview replaces it, and it is given back when the
+    ''' window closes, so that Stampa prints to the printer again.
+    ''' </summary>
+    Dim controllore As System.Drawing.Printing.PrintController
+
     Private Sub Dialog_Print_Preview_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Me.Visible Then
+            controllore = Main.PrintDocument1.PrintController
             NumericUpDown_pagina.Value = 1
             PrintPreviewControl1.StartPage = 0
             PrintPreviewControl1.Document = Main.PrintDocument1
             PrintPreviewControl1.InvalidatePreview()
+        Else
+            Main.PrintDocument1.PrintController = controllore
         End If
     End Sub
 
@@ -26,6 +35,7 @@ Public Class Dialog_Print_Preview
     Private Sub Button_stampa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_stampa.Click
         Main.PrintDialog1.Document = Main.PrintDocument1
         If Main.PrintDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            Main.PrintDocument1.PrintController = controllore
             Main.PrintDocument1.Print()
         End If
     End Sub
