@@ -141,6 +141,36 @@ Public Module Supporto
         Main.Button10.PerformClick()
     End Sub
 
+    ''' <summary>Adds an origin through Aggiungi with the named loads (the default name when nome is "").</summary>
+    Public Sub Aggiungi_origine(ByVal nome As String, ByVal ParamArray carichi As String())
+        Rispondi(Of COMB.def_origine_carichi)(Sub(d)
+                                                  If nome <> "" Then d.TextBox_nome_origine.Text = nome
+                                                  For Each c In carichi
+                                                      d.ListBox1.SelectedItem = c
+                                                      d.Button1.PerformClick()
+                                                  Next
+                                                  d.OK_Button.PerformClick()
+                                              End Sub)
+        Main.Button6.PerformClick()
+    End Sub
+
+    ''' <summary>Selects two loads (by position) and the relation (0 Concorde, 1 Discorde) in def_Vincoli.</summary>
+    Public Sub Scegli_vincolo(ByVal d As COMB.def_Vincoli, ByVal carico1 As Integer, ByVal vincolo As Integer, ByVal carico2 As Integer)
+        DirectCast(d.Controls.Find("ComboBox_carico1", True)(0), ComboBox).SelectedIndex = carico1
+        d.ComboBox_vincolo.SelectedIndex = vincolo
+        d.ComboBox_carico2.SelectedIndex = carico2
+    End Sub
+
+    ''' <summary>Adds one constraint through Definisci.</summary>
+    Public Sub Aggiungi_vincolo(ByVal carico1 As Integer, ByVal vincolo As Integer, ByVal carico2 As Integer)
+        Rispondi(Of COMB.def_Vincoli)(Sub(d)
+                                          Scegli_vincolo(d, carico1, vincolo, carico2)
+                                          d.Button_add_vincolo.PerformClick()
+                                          d.OK_Button.PerformClick()
+                                      End Sub)
+        Main.Button14.PerformClick()
+    End Sub
+
     ''' <summary>The combination counts of the main window, EQU to ECC and the total.</summary>
     Public Function Conteggi() As String
         Return String.Join(" ", {Main.TextBox_EQU.Text, Main.TextBox_STR.Text, Main.TextBox_GEO.Text, Main.TextBox_QP.Text,

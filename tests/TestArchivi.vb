@@ -1,18 +1,6 @@
 ''' <summary>Deleting and moving loads, groups and origins keeps the archives in step.</summary>
 Public Class TestArchivi
 
-    ''' <summary>Adds an origin with the given loads through Aggiungi.</summary>
-    Private Sub Aggiungi_origine(ByVal ParamArray carichi As String())
-        Rispondi(Of COMB.def_origine_carichi)(Sub(d)
-                                                  For Each c In carichi
-                                                      d.ListBox1.SelectedItem = c
-                                                      d.Button1.PerformClick()
-                                                  Next
-                                                  d.OK_Button.PerformClick()
-                                              End Sub)
-        Main.Button6.PerformClick()
-    End Sub
-
     <Fact>
     Public Sub Eliminare_e_spostare_carichi_lascia_gruppi_e_coefficienti_al_loro_posto()
         UI(Sub()
@@ -52,9 +40,9 @@ Public Class TestArchivi
                Nuovo_progetto()
                Aggiungi_carico("Q1", 0, 2)
                Aggiungi_carico("Q2", 0, 10)
-               Aggiungi_origine("Q1")
-               Aggiungi_origine("Q2")
-               Aggiungi_origine("Q1", "Q2")
+               Aggiungi_origine("", "Q1")
+               Aggiungi_origine("", "Q2")
+               Aggiungi_origine("", "Q1", "Q2")
                Main.DataGridView_origine.CurrentCell = Main.DataGridView_origine(1, 1)
                Main.Button9.PerformClick()
                Assert.Equal({"Origine1", "Origine3", "Origine2"}, Enumerable.Range(0, 3).Select(Function(j) Main.DataSet_archivio_origine.Tables(0).Rows(0).Item(j)))

@@ -58,21 +58,13 @@ Public Class TestCombinazioni
                Progetto_esempio()
                ' Q1 concorde with Q2: both present or both absent. Q2 has ψ2 = 0, so it is absent in QP,
                ' FR (when it does not lead) and SIS, and Q1 with it
-               Rispondi(Of COMB.def_Vincoli)(Sub(d)
-                                                 DirectCast(d.Controls.Find("ComboBox_carico1", True)(0), ComboBox).SelectedIndex = 2
-                                                 d.ComboBox_carico2.SelectedIndex = 3
-                                                 d.Button_add_vincolo.PerformClick()
-                                                 d.OK_Button.PerformClick()
-                                             End Sub)
-               Main.Button14.PerformClick()
+               Aggiungi_vincolo(2, 0, 3)
                Assert.Equal("8 8 4 1 1 2 0 0 24", Conteggi())
                ' Q1 discorde with Q2: never together
                Rispondi(Of COMB.def_Vincoli)(Sub(d)
                                                  d.DataGridView_vincoli.CurrentCell = d.DataGridView_vincoli(0, 0)
                                                  d.Button_delete_vincolo.PerformClick()
-                                                 DirectCast(d.Controls.Find("ComboBox_carico1", True)(0), ComboBox).SelectedIndex = 2
-                                                 d.ComboBox_vincolo.SelectedIndex = 1
-                                                 d.ComboBox_carico2.SelectedIndex = 3
+                                                 Scegli_vincolo(d, 2, 1, 3)
                                                  d.Button_add_vincolo.PerformClick()
                                                  d.OK_Button.PerformClick()
                                              End Sub)

@@ -10,21 +10,9 @@ Public Class TestEsportazioni
         Aggiungi_carico("G1", 0, 0)
         Aggiungi_carico("Q1", 0, 2)
         Aggiungi_carico("Q2", 0, 10)
-        Rispondi(Of COMB.def_origine_carichi)(Sub(d)
-                                                  d.TextBox_nome_origine.Text = "Traffico"
-                                                  d.ListBox1.SelectedItem = "Q1"
-                                                  d.Button1.PerformClick()
-                                                  d.OK_Button.PerformClick()
-                                              End Sub)
-        Main.Button6.PerformClick()
+        Aggiungi_origine("Traffico", "Q1")
         Aggiungi_gruppo("Solaio", "G1", "Q1", "Q2")
-        Rispondi(Of COMB.def_Vincoli)(Sub(d)
-                                          d.ComboBox_vincolo.SelectedIndex = 1
-                                          d.ComboBox_carico2.SelectedIndex = 2
-                                          d.Button_add_vincolo.PerformClick()
-                                          d.OK_Button.PerformClick()
-                                      End Sub)
-        Main.Button14.PerformClick()
+        Aggiungi_vincolo(0, 1, 2)
         Return cartella
     End Function
 

@@ -39,12 +39,7 @@ Public Class TestProgetto
 
                Aggiungi_carico("G1", 0, 0)
                Aggiungi_carico("Q1", 0, 2)
-               Rispondi(Of COMB.def_origine_carichi)(Sub(d)
-                                                         d.ListBox1.SelectedItem = "Q1"
-                                                         d.Button1.PerformClick()
-                                                         d.OK_Button.PerformClick()
-                                                     End Sub)
-               Main.Button6.PerformClick()
+               Aggiungi_origine("", "Q1")
                Aggiungi_gruppo("Gruppo1", "Q1")
                Rispondi(Of COMB.Dialog_Load)(Sub(d)
                                                  Assert.Equal("Q1", d.DataGridView_carichi(1, 1).Value)
@@ -103,13 +98,7 @@ Public Class TestProgetto
                Aggiungi_carico("G1", 0, 0)
                Aggiungi_carico("Q1", 0, 2)
                Aggiungi_carico("Q2", 0, 10)
-               Rispondi(Of COMB.def_origine_carichi)(Sub(d)
-                                                         d.TextBox_nome_origine.Text = "Traffico"
-                                                         d.ListBox1.SelectedItem = "Q2"
-                                                         d.Button1.PerformClick()
-                                                         d.OK_Button.PerformClick()
-                                                     End Sub)
-               Main.Button6.PerformClick()
+               Aggiungi_origine("Traffico", "Q2")
                Rispondi(Of COMB.def_gruppi)(Sub(d)
                                                 d.Button6.PerformClick()
                                                 d.ListBox2.SelectedItem = "Q1"
@@ -119,13 +108,7 @@ Public Class TestProgetto
                                             End Sub)
                Main.Button10.PerformClick()
                Aggiungi_gruppo("Gruppo2", "G1")
-               Rispondi(Of COMB.def_Vincoli)(Sub(d)
-                                                 d.ComboBox_vincolo.SelectedIndex = 1
-                                                 d.ComboBox_carico2.SelectedIndex = 2
-                                                 d.Button_add_vincolo.PerformClick()
-                                                 d.OK_Button.PerformClick()
-                                             End Sub)
-               Main.Button14.PerformClick()
+               Aggiungi_vincolo(0, 1, 2)
                Main.ToolStripButton11.PerformClick()
                COMB.My.MyProject.Forms.Dialog_dati_progetto.OK_Button.PerformClick()
                Dim conteggi_salvati = Conteggi()

@@ -15,12 +15,7 @@ Public Class TestStampa
         UI(Sub()
                Main.DataSet_archivio_dati.Tables(0).Rows.Clear()
                Nuovo_progetto()
-               Aggiungi_carico("G1", 0, 0)
-               Aggiungi_carico("G2", 0, 1)
-               Aggiungi_carico("Q1", 0, 2)
-               Aggiungi_carico("Q2", 0, 10)
-               Aggiungi_carico("E1", 0, 14)
-               Aggiungi_gruppo("Gruppo1", "G1", "G2", "Q1", "Q2", "E1")
+               COMB.Module_Open_Save.Aprifile(Dati("esempio.cmb"))
                Aggiungi_gruppo("Gruppo2", "G1", "Q1", "Q2")
 
                ' A short page, so that the project takes several pages

@@ -1,12 +1,5 @@
 Public Class TestVincoli
 
-    ''' <summary>Selects the two loads and the relation in def_Vincoli.</summary>
-    Private Sub Scegli(ByVal d As COMB.def_Vincoli, ByVal carico1 As Integer, ByVal vincolo As Integer, ByVal carico2 As Integer)
-        DirectCast(d.Controls.Find("ComboBox_carico1", True)(0), ComboBox).SelectedIndex = carico1
-        d.ComboBox_vincolo.SelectedIndex = vincolo
-        d.ComboBox_carico2.SelectedIndex = carico2
-    End Sub
-
     <Fact>
     Public Sub Definisci_modifica_ed_elimina_vincoli()
         UI(Sub()
@@ -15,13 +8,13 @@ Public Class TestVincoli
                Aggiungi_carico("Q1", 0, 2)
                Aggiungi_carico("Q2", 0, 10)
                Rispondi(Of COMB.def_Vincoli)(Sub(d)
-                                                 Scegli(d, 0, 0, 1)
+                                                 Scegli_vincolo(d, 0, 0, 1)
                                                  d.Button_add_vincolo.PerformClick()
-                                                 Scegli(d, 1, 0, 2)
+                                                 Scegli_vincolo(d, 1, 0, 2)
                                                  d.Button_add_vincolo.PerformClick()
                                                  ' the second one becomes Discorde
                                                  d.DataGridView_vincoli.CurrentCell = d.DataGridView_vincoli(0, 1)
-                                                 Scegli(d, 1, 1, 2)
+                                                 Scegli_vincolo(d, 1, 1, 2)
                                                  d.Button_modifica_vincolo.PerformClick()
                                                  d.OK_Button.PerformClick()
                                              End Sub)
@@ -53,21 +46,21 @@ Public Class TestVincoli
                Aggiungi_carico("Q1", 0, 2)
                Aggiungi_carico("Q2", 0, 10)
                Rispondi(Of COMB.def_Vincoli)(Sub(d)
-                                                 Scegli(d, 0, 0, 0)
+                                                 Scegli_vincolo(d, 0, 0, 0)
                                                  d.Button_add_vincolo.PerformClick()
                                              End Sub)
                Conferma()
                Rispondi(Of COMB.def_Vincoli)(Sub(d)
-                                                 Scegli(d, 0, 0, 1)
+                                                 Scegli_vincolo(d, 0, 0, 1)
                                                  d.Button_add_vincolo.PerformClick()
-                                                 Scegli(d, 1, 0, 2)
+                                                 Scegli_vincolo(d, 1, 0, 2)
                                                  d.Button_add_vincolo.PerformClick()
-                                                 Scegli(d, 1, 1, 0)
+                                                 Scegli_vincolo(d, 1, 1, 0)
                                                  d.Button_add_vincolo.PerformClick()
                                              End Sub)
                Conferma()
                Rispondi(Of COMB.def_Vincoli)(Sub(d)
-                                                 Scegli(d, 0, 1, 2)
+                                                 Scegli_vincolo(d, 0, 1, 2)
                                                  d.Button_add_vincolo.PerformClick()
                                              End Sub)
                Conferma()
