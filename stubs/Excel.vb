@@ -67,12 +67,6 @@ Namespace Microsoft.Office.Interop.Excel
             Elenco.Add(Attivo)
             Return Attivo
         End Function
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return Elenco.Count
-            End Get
-        End Property
     End Class
 
     Public Class Workbook
@@ -93,13 +87,8 @@ Namespace Microsoft.Office.Interop.Excel
 
         ''' <summary>Writes every sheet as tab-separated text and prints the file paths.</summary>
         Friend Sub Mostra()
-            Dim cartella = Environment.GetEnvironmentVariable("OFFICE_STUB_DIR")
-            If String.IsNullOrEmpty(cartella) Then cartella = IO.Path.GetTempPath()
-            IO.Directory.CreateDirectory(cartella)
             For Each foglio In fogli.Elenco
-                Dim percorso = IO.Path.Combine(cartella, Name & "_" & foglio.Name & ".tsv")
-                IO.File.WriteAllText(percorso, foglio.Testo(), New Text.UTF8Encoding(False))
-                Console.WriteLine(percorso)
+                Scrivi(Name & "_" & foglio.Name & ".tsv", foglio.Testo())
             Next
         End Sub
     End Class
@@ -115,10 +104,9 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        ''' <summary>A sheet by its position (from 1) or by its name.</summary>
+        ''' <summary>A sheet by its position (from 1).</summary>
         Default Public ReadOnly Property Item(Index As Object) As Object
             Get
-                If TypeOf Index Is String Then Return Elenco.Find(Function(f) f.Name = CStr(Index))
                 Return Elenco(CInt(Index) - 1)
             End Get
         End Property
@@ -176,10 +164,6 @@ Namespace Microsoft.Office.Interop.Excel
         End Property
 
         Public Sub [Select](Optional Replace As Object = Nothing)
-            fogli.Attivo = Me
-        End Sub
-
-        Public Sub Activate()
             fogli.Attivo = Me
         End Sub
 

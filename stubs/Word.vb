@@ -125,12 +125,7 @@ Namespace Microsoft.Office.Interop.Word
         End Function
 
         Friend Sub Mostra()
-            Dim cartella = Environment.GetEnvironmentVariable("OFFICE_STUB_DIR")
-            If String.IsNullOrEmpty(cartella) Then cartella = IO.Path.GetTempPath()
-            IO.Directory.CreateDirectory(cartella)
-            Dim percorso = IO.Path.Combine(cartella, Name & ".txt")
-            IO.File.WriteAllText(percorso, Testo(), New Text.UTF8Encoding(False))
-            Console.WriteLine(percorso)
+            Scrivi(Name & ".txt", Testo())
         End Sub
     End Class
 
@@ -283,7 +278,6 @@ Namespace Microsoft.Office.Interop.Word
     Public Class Font
         Public Property Name As String
         Public Property Subscript As Integer
-        Public Property Bold As Integer
     End Class
 
     Public Class Borders
