@@ -747,6 +747,7 @@ residuo:
     ''' FileOk fires only when the user confirms, so cancelling the dialog saves nothing.
     ''' </summary>
     Private Sub SaveFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles SaveFileDialog1.FileOk
+        clear_filename()
         Salvaconnome()
     End Sub
 

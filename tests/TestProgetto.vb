@@ -110,6 +110,7 @@ Public Class TestProgetto
                Aggiungi_gruppo("Gruppo2", "G1")
                Aggiungi_vincolo(0, 1, 2)
                Main.ToolStripButton11.PerformClick()
+               COMB.My.MyProject.Forms.Dialog_dati_progetto.TextBox_dati_comune.Text = "Comune"
                COMB.My.MyProject.Forms.Dialog_dati_progetto.OK_Button.PerformClick()
                Dim conteggi_salvati = Conteggi()
 
@@ -146,6 +147,24 @@ Public Class TestProgetto
            End Sub)
         IO.File.Delete(file)
         IO.File.Delete(file & ".old")
+    End Sub
+
+    <Fact>
+    Public Sub Salva_con_nome_scrive_il_file_scelto()
+        Dim aperto = File_temporaneo(".cmb"), copia = File_temporaneo(".cmb")
+        IO.File.Copy(Dati("esempio.cmb"), aperto)
+        UI(Sub()
+               Main.OpenFileDialog1.FileName = aperto
+               Conferma()
+               Gestore("OpenFileDialog1_FileOk", Main.OpenFileDialog1, New ComponentModel.CancelEventArgs())
+               Main.SaveFileDialog1.FileName = copia
+               Gestore("SaveFileDialog1_FileOk", Main.SaveFileDialog1, New ComponentModel.CancelEventArgs())
+               Assert.Equal("COMB 1.0 - " & copia, Main.Text)
+           End Sub)
+        Assert.Equal(IO.File.ReadAllText(Dati("esempio.cmb")), IO.File.ReadAllText(aperto))
+        Assert.Equal(IO.File.ReadAllText(aperto), IO.File.ReadAllText(copia))
+        IO.File.Delete(aperto)
+        IO.File.Delete(copia)
     End Sub
 
     <Fact>
