@@ -305,10 +305,10 @@ Partial Public Class Dialog_Load
                 If Main.DataSet_archivio_carichi.Tables(0).Rows(i - 1).Item(21) = True Then
                     DataGridView_carichi(19, i - 1).Value = "Princ/Sec"
                 Else
-                    DataGridView_carichi(19, i - 1).Value = "Secondario"
+                    DataGridView_carichi(19, i - 1).Value = "Principale"
                 End If
             Else
-                DataGridView_carichi(19, i - 1).Value = "Principale"
+                DataGridView_carichi(19, i - 1).Value = "Secondario"
             End If
         Next
     End Sub

@@ -39,12 +39,23 @@ Public Class TestProgetto
 
                Aggiungi_carico("G1", 0, 0)
                Aggiungi_carico("Q1", 0, 2)
+               For Each principale In {True, False}
+                   Rispondi(Of COMB.def_Load)(Sub(d)
+                                                  d.ComboBox_tipo_azione.SelectedIndex = 2
+                                                  d.TextBox_nome_carico.Text = If(principale, "QP", "QS")
+                                                  d.CheckBox_princ.Checked = principale
+                                                  d.CheckBox_sec.Checked = Not principale
+                                                  d.Button1.PerformClick()
+                                              End Sub)
+                   Main.Button1.PerformClick()
+               Next
                Aggiungi_origine("", "Q1")
                Aggiungi_gruppo("Gruppo1", "Q1")
                Rispondi(Of COMB.Dialog_Load)(Sub(d)
                                                  Assert.Equal("Q1", d.DataGridView_carichi(1, 1).Value)
                                                  Assert.Equal("Gruppo1", d.DataGridView_carichi(5, 1).Value)
-                                                 Assert.Equal("Permanente", d.DataGridView_carichi(19, 0).Value)
+                                                 Assert.Equal({"Permanente", "Princ/Sec", "Principale", "Secondario"},
+                                                              Enumerable.Range(0, 4).Select(Function(i) d.DataGridView_carichi(19, i).Value))
                                                  d.OK_Button.PerformClick()
                                              End Sub)
                Main.ToolStripButton2.PerformClick()
