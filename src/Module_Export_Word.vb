@@ -225,7 +225,7 @@ Module Module_Export_Word
     ''' Crea la relazione in Word: il titolo del progetto ("Senza Titolo" se manca), poi un capitolo
     ''' per ogni voce spuntata in Dialog_Export_Word: le tabelle di input come le legge l'esportazione
     ''' in Excel e le tabelle delle combinazioni di Dialog_Combinazioni dopo il riempimento
-    ''' corrispondente. Word viene reso visibile alla fine.
+    ''' corrispondente. Word è visibile durante la generazione se CheckBox1 è spuntata, e alla fine.
     ''' </summary>
     Sub Crea_file_word()
         Dim oWord As New Microsoft.Office.Interop.Word.Application
@@ -240,7 +240,7 @@ Module Module_Export_Word
 
         carica_selezionati()
 
-        oWord.Visible = False
+        oWord.Visible = Dialog_Export_Word.CheckBox1.Checked
         oDoc = oWord.Documents.Add()
         oPara1 = oDoc.Paragraphs.Add()
 
