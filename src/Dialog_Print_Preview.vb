@@ -7,14 +7,16 @@ Option Compare Text
 Public Class Dialog_Print_Preview
 
     ''' <summary>
-    ''' The document's own print controller: the preview replaces it, and it is given back when the
-    ''' window closes, so that Stampa prints to the printer again.
+    ''' The controller that prints to the printer. The document is given it when the preview opens,
+    ''' since under Mono the preview keeps a controller left by the print dialog and prints with it;
+    ''' the preview then replaces it, and it is given back when the window closes and before
+    ''' "Stampa...", so that Stampa prints to the printer again.
     ''' </summary>
-    Dim controllore As System.Drawing.Printing.PrintController
+    Dim controllore As New System.Drawing.Printing.StandardPrintController
 
     Private Sub Dialog_Print_Preview_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Me.Visible Then
-            controllore = Main.PrintDocument1.PrintController
+            Main.PrintDocument1.PrintController = controllore
             NumericUpDown_pagina.Value = 1
             PrintPreviewControl1.StartPage = 0
             PrintPreviewControl1.Document = Main.PrintDocument1

@@ -950,9 +950,10 @@ Module Module_Print
     Public Sub stampa(ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
         ' Each page starts 20 px below the top margin. The module-level position is then advanced
-        ' by every section drawn on this page.
+        ' by every section drawn on this page, and indice counts the sections ended on this page.
         coord_x = e.MarginBounds.Left + 10
         coord_y = e.MarginBounds.Top + 20
+        indice = 0
 
         'stampa la cornice
         cornice_stampa(Main.PrintDocument1, e, n_pag, "")
@@ -992,9 +993,13 @@ Module Module_Print
 
             If Dialog_Print_Preview.CheckBox_Carichi.Checked = True Then
 
-                ' The heading is printed only while no row of the section has been drawn yet, so
-                ' continuation pages show the table without it.
-                If riga_carichi = 0 Then
+                ' The heading is printed once, on the page where the section starts (np_carichi),
+                ' so continuation pages show the table without it. Each later section starts only
+                ' when the sections before it have ended on this page and its heading (45 px with
+                ' the gap), title row and first row (about 30 px) fit above the footer; otherwise
+                ' it waits for the next page.
+                If np_carichi = 0 Then
+                    np_carichi = n_pag + 1
                     e.Graphics.DrawString("Carichi", font2, Brushes.Black, coord_x, coord_y)
                     coord_y += 25
                 End If
@@ -1003,8 +1008,8 @@ Module Module_Print
                     print_tabella_carichi(e, coord_y)
                 End If
 
-                ' indice counts, across pages, the sections found to have nothing left to print. A
-                ' section that is switched off or empty also adds one.
+                ' indice counts the sections that have nothing left to print. A section that is
+                ' switched off or empty also adds one.
                 If riga_carichi = Main.DataSet_archivio_carichi.Tables(0).Rows.Count Then indice += 1
 
             Else
@@ -1019,18 +1024,19 @@ Module Module_Print
 
             If Dialog_Print_Preview.CheckBox_Origini.Checked = True Then
 
-                If riga_origini = 0 Then
+                If np_origini = 0 And indice = 1 And coord_y + 45 + 30 <= e.MarginBounds.Bottom - 20 Then
+                    np_origini = n_pag + 1
                     ' The extra 20 px separate this section from the table above it.
                     coord_y += 20
                     e.Graphics.DrawString("Origini", font2, Brushes.Black, coord_x, coord_y)
                     coord_y += 25
                 End If
 
-                If riga_origini < Main.DataSet_archivio_origine.Tables(0).Columns.Count Then
+                If np_origini > 0 And riga_origini < Main.DataSet_archivio_origine.Tables(0).Columns.Count Then
                     print_tabella_origini(e, coord_y)
                 End If
 
-                If riga_origini = Main.DataSet_archivio_origine.Tables(0).Columns.Count Then indice += 1
+                If np_origini > 0 And riga_origini = Main.DataSet_archivio_origine.Tables(0).Columns.Count Then indice += 1
 
             Else
                 indice += 1
@@ -1046,18 +1052,19 @@ Module Module_Print
 
             If Dialog_Print_Preview.CheckBox_Gruppi.Checked = True Then
 
-                If riga_gruppi = 0 Then
+                If np_gruppi = 0 And indice = 2 And coord_y + 45 + 30 <= e.MarginBounds.Bottom - 20 Then
+                    np_gruppi = n_pag + 1
                     coord_y += 20
                     e.Graphics.DrawString("Gruppi", font2, Brushes.Black, coord_x, coord_y)
                     coord_y += 25
                 End If
 
 
-                If riga_gruppi < Main.DataSet_archivio_gruppi.Tables(0).Columns.Count Then
+                If np_gruppi > 0 And riga_gruppi < Main.DataSet_archivio_gruppi.Tables(0).Columns.Count Then
                     print_tabella_gruppi(e, coord_y)
                 End If
 
-                If riga_gruppi = Main.DataSet_archivio_gruppi.Tables(0).Columns.Count Then indice += 1
+                If np_gruppi > 0 And riga_gruppi = Main.DataSet_archivio_gruppi.Tables(0).Columns.Count Then indice += 1
             Else
                 indice += 1
             End If
@@ -1070,17 +1077,18 @@ Module Module_Print
 
             If Dialog_Print_Preview.CheckBox_Vincoli.Checked = True Then
 
-                If riga_vincoli = 0 Then
+                If np_vincoli = 0 And indice = 3 And coord_y + 45 + 30 <= e.MarginBounds.Bottom - 20 Then
+                    np_vincoli = n_pag + 1
                     coord_y += 20
                     e.Graphics.DrawString("Vincoli", font2, Brushes.Black, coord_x, coord_y)
                     coord_y += 25
                 End If
 
-                If riga_vincoli < Main.DataGridView_vincoli.RowCount Then
+                If np_vincoli > 0 And riga_vincoli < Main.DataGridView_vincoli.RowCount Then
                     print_tabella_vincoli(e, coord_y)
                 End If
 
-                If riga_vincoli = Main.DataGridView_vincoli.RowCount Then indice += 1
+                If np_vincoli > 0 And riga_vincoli = Main.DataGridView_vincoli.RowCount Then indice += 1
             Else
                 indice += 1
             End If
@@ -1095,18 +1103,19 @@ Module Module_Print
 
                 Dialog_Analisi.carica_tabella()
 
-                If riga_analisi = 0 Then
+                If np_analisi = 0 And indice = 4 And coord_y + 45 + 30 <= e.MarginBounds.Bottom - 20 Then
+                    np_analisi = n_pag + 1
                     coord_y += 20
                     e.Graphics.DrawString("Analisi", font2, Brushes.Black, coord_x, coord_y)
                     coord_y += 25
                 End If
 
-                If riga_analisi < Dialog_Analisi.DataGridView_Analisi_Attive.RowCount Then
+                If np_analisi > 0 And riga_analisi < Dialog_Analisi.DataGridView_Analisi_Attive.RowCount Then
                     print_tabella_analisi(e, coord_y)
 
                 End If
 
-                If riga_analisi = Dialog_Analisi.DataGridView_Analisi_Attive.RowCount Then indice += 1
+                If np_analisi > 0 And riga_analisi = Dialog_Analisi.DataGridView_Analisi_Attive.RowCount Then indice += 1
             Else
                 indice += 1
             End If
@@ -1120,18 +1129,19 @@ Module Module_Print
 
             If Dialog_Print_Preview.CheckBox_Combinazioni.Checked = True Then
 
-                If riga_combinazioni = 0 Then
+                If np_combinazioni = 0 And indice = 5 And coord_y + 45 + 30 <= e.MarginBounds.Bottom - 20 Then
+                    np_combinazioni = n_pag + 1
                     coord_y += 20
                     e.Graphics.DrawString("Combinazioni", font2, Brushes.Black, coord_x, coord_y)
                     coord_y += 25
                 End If
 
 
-                If riga_combinazioni < 20 Then
+                If np_combinazioni > 0 And riga_combinazioni < 20 Then
                     print_tabella_combinazioni(e, coord_y)
                 End If
 
-                If riga_combinazioni = 20 Then indice += 1
+                If np_combinazioni > 0 And riga_combinazioni = 20 Then indice += 1
 
             Else
                 indice += 1
