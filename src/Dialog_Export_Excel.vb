@@ -18,7 +18,7 @@ Public Class Dialog_Export_Excel
     Dim ds As DataSet
     Dim tables As DataTableCollection
     Dim source1 As New BindingSource()
-    Dim APP As New Microsoft.Office.Interop.Excel.Application
+    Dim APP As Microsoft.Office.Interop.Excel.Application
     Dim workbook As Microsoft.Office.Interop.Excel.Workbook
     Dim worksheet As Microsoft.Office.Interop.Excel.Worksheet
 
@@ -81,9 +81,15 @@ Public Class Dialog_Export_Excel
         Dim n_fogli As Integer
         ' A new Excel instance is started for each export. It stays hidden until every sheet is
         ' written, then is made visible with the workbook left open.
-        Dim Microsoft_Office_Interop_Excel As New Microsoft.Office.Interop.Excel.Application
-        Microsoft_Office_Interop_Excel.Visible = False
-        Microsoft_Office_Interop_Excel.Workbooks.Add()
+        Dim Microsoft_Office_Interop_Excel As Microsoft.Office.Interop.Excel.Application = Nothing
+        ' Without Excel the creation throws, and the check below finds nothing.
+        Try
+            Microsoft_Office_Interop_Excel = New Microsoft.Office.Interop.Excel.Application
+            Microsoft_Office_Interop_Excel.Visible = False
+            Microsoft_Office_Interop_Excel.Workbooks.Add()
+        Catch ex As Runtime.InteropServices.COMException
+            Microsoft_Office_Interop_Excel = Nothing
+        End Try
         Dim i_fogli As Integer
         Dim i_input_1 As Integer
         Dim i_output_1 As Integer
@@ -413,7 +419,7 @@ Public Class Dialog_Export_Excel
             Exit Sub
         End If
         'imposta nome foglio
-        foglio.Name = "Guppi"
+        foglio.Name = "Gruppi"
         'seleziono il foglio
         foglio.Select()
         'carico la tabella
@@ -1059,8 +1065,9 @@ Public Class Dialog_Export_Excel
     End Sub
 
     ''' <summary>
-    ''' Propagates a change across tree levels. Parents cascade down on a full flip, counts from the
-    ''' children roll up to the parents, and then all current states are snapshotted into column 1.
+    ''' Propagates a change across tree levels. Parents cascade down when ticked or unticked, counts
+    ''' from the children roll up to the parents, and then all current states are snapshotted into
+    ''' column 1.
     ''' </summary>
     Public Sub combinazioni(ByVal livello As Integer, ByVal nodo_0 As Integer, ByVal nodo_1 As Integer, ByVal nodo_2 As Integer)
         'blocco variabili
@@ -1080,12 +1087,11 @@ Public Class Dialog_Export_Excel
             '1 livello
             'blocco carichi
             If Me.i_input_0(0, 0) = 0 Then
-                ' A parent cascades to its children only when it has flipped fully between 0 and 2
-                ' since the last pass. The flip is found by comparing column 0 with the snapshot
-                ' in column 1. A click on a partial parent (state 1) sets it to 0 through
-                ' cambia_stato but leaves its children unchanged, because the snapshot is 1, not
-                ' 2.
-                If Me.i_input_0(0, 1) = 2 Then
+                ' A parent cascades to its children only when it has been ticked (0 to 2) or
+                ' unticked (1 or 2 to 0) since the last pass. The change is found by comparing
+                ' column 0 with the snapshot in column 1. A click on a partial parent (state 1)
+                ' sets it to 0 through cambia_stato and unticks its children too.
+                If Me.i_input_0(0, 1) <> 0 Then
                     For i = 1 To 5
                         Me.i_input_1(i - 1, 0) = 0
                     Next i
@@ -1101,7 +1107,7 @@ Public Class Dialog_Export_Excel
             '2 livello
             'blocco combinazione
             If Me.i_output_0(0, 0) = 0 Then
-                If Me.i_output_0(0, 1) = 2 Then
+                If Me.i_output_0(0, 1) <> 0 Then
                     For i = 1 To 3
                         Me.i_output_1(i - 1, 0) = 0
                         'blocco Giunzioni
@@ -1163,10 +1169,10 @@ Public Class Dialog_Export_Excel
 
             'blocco Giunzioni
             For i = 1 To 3
-                ' Same full-flip rule as at root level: a group cascades to its eight leaves only
-                ' after going from 0 to 2 or from 2 to 0.
+                ' Same rule as at root level: a group cascades to its eight leaves only after
+                ' going from 0 to 2 or from 1 or 2 to 0.
                 If Me.i_output_1(i - 1, 0) = 0 Then
-                    If Me.i_output_1(i - 1, 1) = 2 Then
+                    If Me.i_output_1(i - 1, 1) <> 0 Then
                         For j = 1 To 8
                             Me.i_output_2(i - 1, j - 1, 0) = 0
                         Next j
@@ -1230,8 +1236,8 @@ Public Class Dialog_Export_Excel
         Call carica_immagini()
 
         ' These snapshots must be taken after every cascade and recount above, because the next
-        ' click compares against them to detect a full flip. Copying before the cascade would make
-        ' column 1 equal column 0, and no parent would ever cascade.
+        ' click compares against them to detect a tick or untick. Copying before the cascade would
+        ' make column 1 equal column 0, and no parent would ever cascade.
         Me.i_input_0(0, 1) = Me.i_input_0(0, 0)
         Me.i_output_0(0, 1) = Me.i_output_0(0, 0)
         '2 livello

@@ -30,7 +30,7 @@
         Dim TreeNode5 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("Analisi")
         Dim TreeNode6 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("Dati di Input", New System.Windows.Forms.TreeNode() {TreeNode1, TreeNode2, TreeNode3, TreeNode4, TreeNode5})
         Dim TreeNode7 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("SLU - EQU")
-        Dim TreeNode8 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("SLE - STR")
+        Dim TreeNode8 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("SLU - STR")
         Dim TreeNode9 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("SLU - GEO")
         Dim TreeNode10 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("SLE - Quasi Permanente")
         Dim TreeNode11 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("SLE - Frequente")
@@ -129,7 +129,7 @@
         TreeNode7.Name = "N1_1_1"
         TreeNode7.Text = "SLU - EQU"
         TreeNode8.Name = "N1_1_2"
-        TreeNode8.Text = "SLE - STR"
+        TreeNode8.Text = "SLU - STR"
         TreeNode9.Name = "N1_1_3"
         TreeNode9.Text = "SLU - GEO"
         TreeNode10.Name = "N1_1_4"

@@ -161,8 +161,8 @@ Public Class Dialog_Export_Word
 
     ''' <summary>
     ''' Pushes a change down to children and up to parents. Column 1 holds the states from the
-    ''' previous call. A parent passes its state to its children only on a 0→2 or 2→0 change, so
-    ''' other calls that merely recompute the parent leave the children alone.
+    ''' previous call. A parent passes its state to its children only when it goes from 0 to 2 or
+    ''' from 1 or 2 to 0, so other calls that merely recompute the parent leave the children alone.
     ''' </summary>
     Public Sub combinazioni(ByVal livello As Integer, ByVal nodo_0 As Integer, ByVal nodo_1 As Integer, ByVal nodo_2 As Integer)
         Dim i As Integer
@@ -177,7 +177,7 @@ Public Class Dialog_Export_Word
 
         If livello = 0 Then
             If i_input_w_0(0, 0) = 0 Then
-                If i_input_w_0(0, 1) = 2 Then
+                If i_input_w_0(0, 1) <> 0 Then
                     For i = 1 To 5
                         i_input_w_1(i - 1, 0) = 0
                     Next i
@@ -190,7 +190,7 @@ Public Class Dialog_Export_Word
                 End If
             End If
             If i_output_w_0(0, 0) = 0 Then
-                If i_output_w_0(0, 1) = 2 Then
+                If i_output_w_0(0, 1) <> 0 Then
                     For i = 1 To 3
                         i_output_w_1(i - 1, 0) = 0
                         For j = 1 To 8
@@ -238,10 +238,10 @@ Public Class Dialog_Export_Word
             End If
 
             ' Handles a click on a middle output node by cascading it to its eight leaves, again
-            ' only on a full change since the last call.
+            ' only when it has been ticked or unticked since the last call.
             For i = 1 To 3
                 If i_output_w_1(i - 1, 0) = 0 Then
-                    If i_output_w_1(i - 1, 1) = 2 Then
+                    If i_output_w_1(i - 1, 1) <> 0 Then
                         For j = 1 To 8
                             i_output_w_2(i - 1, j - 1, 0) = 0
                         Next j

@@ -198,7 +198,8 @@ Partial Public Class Dialog_Load
 
             If Main.DataSet_archivio_carichi.Tables(0).Rows(i - 1).Item(14) = False Then
                 DataGridView_carichi(8, i - 1).Value = "-"
-            ElseIf Main.DataSet_archivio_carichi.Tables(0).Rows(i - 1).Item(15) = False Then
+            End If
+            If Main.DataSet_archivio_carichi.Tables(0).Rows(i - 1).Item(15) = False Then
                 DataGridView_carichi(9, i - 1).Value = "-"
             End If
         Next
@@ -220,7 +221,8 @@ Partial Public Class Dialog_Load
 
                 If Main.DataSet_archivio_carichi.Tables(0).Rows(i - 1).Item(16) = False Then
                     DataGridView_carichi(10, i - 1).Value = "-"
-                ElseIf Main.DataSet_archivio_carichi.Tables(0).Rows(i - 1).Item(17) = False Then
+                End If
+                If Main.DataSet_archivio_carichi.Tables(0).Rows(i - 1).Item(17) = False Then
                     DataGridView_carichi(11, i - 1).Value = "-"
                 End If
             Else
@@ -245,7 +247,8 @@ Partial Public Class Dialog_Load
 
                 If Main.DataSet_archivio_carichi.Tables(0).Rows(i - 1).Item(18) = False Then
                     DataGridView_carichi(12, i - 1).Value = "-"
-                ElseIf Main.DataSet_archivio_carichi.Tables(0).Rows(i - 1).Item(19) = False Then
+                End If
+                If Main.DataSet_archivio_carichi.Tables(0).Rows(i - 1).Item(19) = False Then
                     DataGridView_carichi(13, i - 1).Value = "-"
                 End If
             Else
@@ -321,9 +324,15 @@ Partial Public Class Dialog_Load
     ' 
     ' ###############################################################################################################
     Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
-        Dim newExcel As Excel.Application = New Excel.Application()
-        newExcel.Visible = False
-        newExcel.Workbooks.Add()
+        Dim newExcel As Excel.Application = Nothing
+        ' Without Excel the creation throws, and the check below finds nothing.
+        Try
+            newExcel = New Excel.Application
+            newExcel.Visible = False
+            newExcel.Workbooks.Add()
+        Catch ex As Runtime.InteropServices.COMException
+            newExcel = Nothing
+        End Try
         If (newExcel Is Nothing) Then
             MsgBox("Excel non installato!!", , "Errore")
         Else

@@ -42,6 +42,7 @@ Public Class Dialog_gruppi
         For k = 1 To nCarichi
 
             DataGridView_gruppi.Rows.Add()
+            DataGridView_gruppi.Item(0, k - 1).Value = Main.DataSet_archivio_carichi.Tables(0).Rows(k - 1).Item(0)
 
         Next
 
@@ -50,8 +51,6 @@ Public Class Dialog_gruppi
 
 
             For i = 1 To nCarichi
-
-                DataGridView_gruppi.Item(0, i - 1).Value = Main.DataSet_archivio_carichi.Tables(0).Rows(i - 1).Item(0)
 
                 ' Rows 1 onward of the groups tables line up with load row i-1; 1 marks
                 ' membership.
@@ -74,13 +73,19 @@ Public Class Dialog_gruppi
     Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
 
 
-        Dim oExcel As New Excel.Application
+        Dim oExcel As Excel.Application = Nothing
         Dim oBook As Excel.Workbook
         Dim oSheet As Excel.Worksheet
         Dim numCarichi As Integer
 
-        oExcel.Visible = False
-        oExcel.Workbooks.Add()
+        ' Without Excel the creation throws, and the check below finds nothing.
+        Try
+            oExcel = New Excel.Application
+            oExcel.Visible = False
+            oExcel.Workbooks.Add()
+        Catch ex As Runtime.InteropServices.COMException
+            oExcel = Nothing
+        End Try
 
         If oExcel Is Nothing Then
 

@@ -62,13 +62,19 @@ Public Class Dialog_origini
 
     Private Sub ToolStripButton9_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton9.Click
         ' Istanzio i fogli di Excel
-        Dim ExcelApp As New Microsoft.Office.Interop.Excel.Application
+        Dim ExcelApp As Microsoft.Office.Interop.Excel.Application = Nothing
         Dim xlsheet As Excel.Worksheet
         Dim xlbook As Excel.Workbook
         Dim kk, worksheet_number, worksheet_index As Integer
 
-        ExcelApp.Visible = False
-        ExcelApp.Workbooks.Add()
+        ' Without Excel the creation throws, and the check below finds nothing.
+        Try
+            ExcelApp = New Microsoft.Office.Interop.Excel.Application
+            ExcelApp.Visible = False
+            ExcelApp.Workbooks.Add()
+        Catch ex As Runtime.InteropServices.COMException
+            ExcelApp = Nothing
+        End Try
 
         ' Controllo che Excel sia installato
         If ExcelApp Is Nothing Then

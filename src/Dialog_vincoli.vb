@@ -68,9 +68,14 @@ Public Class Dialog_vincoli
         Dim nlavoro, i As Integer
 
         ' apre Excel e il workbook, imposta invisibile (se lo rendo visibile poi non funziona più sempre)
-        xlapp = New Microsoft.Office.Interop.Excel.Application
-        xlapp.Visible = False
-        xlapp.Workbooks.Add()
+        ' Without Excel the creation throws, and the check below finds nothing.
+        Try
+            xlapp = New Microsoft.Office.Interop.Excel.Application
+            xlapp.Visible = False
+            xlapp.Workbooks.Add()
+        Catch ex As Runtime.InteropServices.COMException
+            xlapp = Nothing
+        End Try
 
         If xlapp Is Nothing Then
             MsgBox("Excel non installato!!", MsgBoxStyle.OkOnly, "Errore")

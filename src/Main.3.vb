@@ -149,6 +149,8 @@ meno_one:
 
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        ' With no row there is nothing to move.
+        If DataGridView_carichi.CurrentRow Is Nothing Then Exit Sub
         ' Moves the selected load one place up and keeps the focus in the same column of the moved
         ' row.
         Dim index As Integer = DataGridView_carichi.CurrentRow.Index
@@ -171,6 +173,7 @@ meno_one:
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        If DataGridView_carichi.CurrentRow Is Nothing Then Exit Sub
         Dim index As Integer = DataGridView_carichi.CurrentRow.Index
         Dim index_cella(2) As Integer
 
@@ -761,11 +764,11 @@ residuo:
     End Sub
 
     ''' <summary>
-    ''' The project is reset with the same routine as the New command before the file is read.
+    ''' The project is reset with the same routine as the New command before the file is read;
+    ''' when its question is cancelled, the project stays and nothing is read.
     ''' </summary>
     Private Sub OpenFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog1.FileOk
-        Lavoro_Nuovo()
-        Aprifile("")
+        If Lavoro_Nuovo() Then Aprifile("")
     End Sub
 
     Private Sub NuovoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NuovoToolStripMenuItem.Click
@@ -786,6 +789,7 @@ residuo:
 
 #Region "Set positions"
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
+        If DataGridView_origine.CurrentRow Is Nothing Then Exit Sub
         Dim index As Integer = DataGridView_origine.CurrentRow.Index
         Dim index_cella(2) As Integer
 
@@ -804,6 +808,7 @@ residuo:
     End Sub
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
+        If DataGridView_origine.CurrentRow Is Nothing Then Exit Sub
         Dim index As Integer = DataGridView_origine.CurrentRow.Index
         Dim index_cella(2) As Integer
 

@@ -4,10 +4,11 @@ Partial Public Class Main
 #Region "Barra degli strumenti"
 
     ''' <summary>
-    ''' Moves the current group one row up and keeps the same column selected on its new row. It
-    ''' needs a current cell: with none, CurrentRow is Nothing and this throws.
+    ''' Moves the current group one row up and keeps the same column selected on its new row. With
+    ''' no current cell, CurrentRow is Nothing and nothing moves.
     ''' </summary>
     Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
+        If DataGridView_gruppi.CurrentRow Is Nothing Then Exit Sub
         Dim index As Integer
         Dim selectedCells(2) As Integer
         'selectedCells(0) = indice riga; selectedCells(1) = indice colonna
@@ -35,9 +36,11 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
-    ''' Moves the current group one row down. It needs a current cell, just as the up button does.
+    ''' Moves the current group one row down. Without a current cell nothing moves, as for the up
+    ''' button.
     ''' </summary>
     Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
+        If DataGridView_gruppi.CurrentRow Is Nothing Then Exit Sub
         Dim index As Integer
         Dim selectedCells(2) As Integer
         'selectedCells(0) = indice riga; selectedCells(1) = indice colonna

@@ -148,13 +148,14 @@ Module Module_Open_Save
         Dim reader As System.IO.StreamReader
         Dim stringa As String
 
-        ' The remembered filename and the window title always come from the open dialog, even when
-        ' fname gives the file actually read.
+        ' The remembered filename and the window title come from the open dialog, or from fname
+        ' when it gives the file to read.
         filename = Main.OpenFileDialog1.FileName
 
         If fname = "" Then
             reader = System.IO.File.OpenText(filename)
         Else
+            filename = fname
             reader = System.IO.File.OpenText(fname)
         End If
 
@@ -166,21 +167,25 @@ Module Module_Open_Save
         Main.DataSet_archivio_origine.Tables(0).Columns.Clear()
         Main.DataSet_archivio_gruppi.Tables(0).Rows.Clear()
         Main.DataSet_archivio_gruppi.Tables(0).Columns.Clear()
+        Main.DataSet_archivio_gruppi.Tables(1).Rows.Clear()
+        Main.DataSet_archivio_gruppi.Tables(1).Columns.Clear()
         Main.DataSet_archivio_vincoli.Tables(0).Rows.Clear()
         Main.DataSet_archivio_vincoli.Tables(0).Columns.Clear()
         Main.DataSet_archivio_analisi.Tables(0).Rows.Clear()
+        Main.DataSet_archivio_dati.Tables(0).Rows.Clear()
 
         'Qui va ad azzerare dati e matrici
         'individua la stringa '---Carichi:'
         stringa = reader.ReadLine
         ' Everything before this marker, including the banner lines, is skipped. Under Option
-        ' Compare Text the marker match ignores case.
-        Do Until stringa = "---Carichi:"
+        ' Compare Text the marker match ignores case. At the end of the file ReadLine gives
+        ' Nothing, which ends this loop and the ones below, so a missing section is left empty.
+        Do Until stringa = "---Carichi:" Or stringa Is Nothing
             stringa = reader.ReadLine
         Loop
         'percorre la stringa '---Carichi:' fino al limite
 
-        Do Until stringa = "---End Carichi"
+        Do Until stringa = "---End Carichi" Or stringa Is Nothing
             stringa = reader.ReadLine
             ' Blank lines inside a section are ignored rather than turned into empty rows.
             If stringa <> "---End Carichi" Then
@@ -196,11 +201,11 @@ Module Module_Open_Save
 
         'individua la stringa '---Origine:'
         stringa = reader.ReadLine
-        Do Until stringa = "---Origine:"
+        Do Until stringa = "---Origine:" Or stringa Is Nothing
             stringa = reader.ReadLine
         Loop
 
-        Do Until stringa = "---End Origine"
+        Do Until stringa = "---End Origine" Or stringa Is Nothing
             stringa = reader.ReadLine
             If stringa <> "---End Origine" Then
                 If stringa <> "" Then
@@ -214,11 +219,11 @@ Module Module_Open_Save
 
         'individua la stringa '---Gruppi:'
         stringa = reader.ReadLine
-        Do Until stringa = "---Gruppi:"
+        Do Until stringa = "---Gruppi:" Or stringa Is Nothing
             stringa = reader.ReadLine
         Loop
 
-        Do Until stringa = "---End Gruppi"
+        Do Until stringa = "---End Gruppi" Or stringa Is Nothing
             stringa = reader.ReadLine
             If stringa <> "---End Gruppi" Then
                 If stringa <> "" Then
@@ -235,11 +240,11 @@ Module Module_Open_Save
 
         'individua la stringa '---Vincoli:'
         stringa = reader.ReadLine
-        Do Until stringa = "---Vincoli:"
+        Do Until stringa = "---Vincoli:" Or stringa Is Nothing
             stringa = reader.ReadLine
         Loop
 
-        Do Until stringa = "---End Vincoli"
+        Do Until stringa = "---End Vincoli" Or stringa Is Nothing
             stringa = reader.ReadLine
             If stringa <> "---End Vincoli" Then
                 If stringa <> "" Then
@@ -252,11 +257,11 @@ Module Module_Open_Save
 
         'individua la stringa '---Analisi:'
         stringa = reader.ReadLine
-        Do Until stringa = "---Analisi:"
+        Do Until stringa = "---Analisi:" Or stringa Is Nothing
             stringa = reader.ReadLine
         Loop
 
-        Do Until stringa = "---End Analisi"
+        Do Until stringa = "---End Analisi" Or stringa Is Nothing
             stringa = reader.ReadLine
             If stringa <> "---End Analisi" Then
                 If stringa <> "" Then
@@ -269,11 +274,11 @@ Module Module_Open_Save
 
         'individua la stringa '---Dati:'
         stringa = reader.ReadLine
-        Do Until stringa = "---Dati:"
+        Do Until stringa = "---Dati:" Or stringa Is Nothing
             stringa = reader.ReadLine
         Loop
 
-        Do Until stringa = "---End Dati"
+        Do Until stringa = "---End Dati" Or stringa Is Nothing
             stringa = reader.ReadLine
             If stringa <> "---End Dati" Then
                 If stringa <> "" Then
@@ -571,6 +576,7 @@ Module Module_Open_Save
         'Trasforma un testo inserito a codice in testo multilinea
         Dim maxdati As Integer
         Dim minore_sette As Integer
+        Dim fine_marcatore As Integer
         Dim j As Integer
         Dim letto As String
         Dim coperto As String
@@ -580,13 +586,14 @@ Module Module_Open_Save
         letto = ""
         maxdati = Len(stringa)
         ' Only the first Len - 7 characters are scanned for the 8-character "$vbCrLf$" marker. The
-        ' last 7 characters are then appended unchanged, so a string of 7 characters or fewer is
-        ' returned as it is, and an empty string gives an empty result.
+        ' last 7 characters, less those of a marker that reaches into them, are then appended
+        ' unchanged, so a string of 7 characters or fewer is returned as it is, and an empty string
+        ' gives an empty result. A "$" that starts no marker is kept.
         minore_sette = maxdati - 7
 
         For i = 1 To minore_sette
             letto = stringa(i - 1)
-            If stringa(i - 1) = "$" Then
+            If Mid(stringa, i, 8) = "$vbCrLf$" Then
                 If stringa(i - 1 + 1) = "v" Then
                     If stringa(i - 1 + 2) = "b" Then
                         If stringa(i - 1 + 3) = "C" Then
@@ -598,6 +605,7 @@ Module Module_Open_Save
                                             ' Together with the loop's own step this moves past
                                             ' the whole marker.
                                             i = i + 7
+                                            fine_marcatore = i
                                         End If
                                     End If
                                 End If
@@ -616,7 +624,7 @@ Module Module_Open_Save
             j = maxdati - 1
         End If
 
-        For i = maxdati - j To maxdati
+        For i = Math.Max(maxdati - j, fine_marcatore + 1) To maxdati
             letto = stringa(i - 1)
             coperto = coperto & letto
         Next
@@ -625,10 +633,11 @@ Module Module_Open_Save
         testo_multilinea = coperto
 
     End Function
-    Sub Lavoro_Nuovo()
-        'Pulisce la tabella e la porta in default
-        clear_filename()
+    Function Lavoro_Nuovo() As Boolean
+        'Pulisce la tabella e la porta in default; restituisce True se il lavoro è stato azzerato
+        Lavoro_Nuovo = False
         If MsgBox("Tutto il lavoro non salvato andrà perso. Continuare?", MsgBoxStyle.OkCancel, "Attenzione!") = MsgBoxResult.Ok Then
+            clear_filename()
             Main.DataSet_archivio_gruppi.Tables(0).Rows.Clear()
             Main.DataSet_archivio_gruppi.Tables(0).Columns.Clear()
             Main.DataSet_archivio_origine.Tables(0).Rows.Clear()
@@ -652,9 +661,10 @@ Module Module_Open_Save
             Main.Text = "COMB 1.0"
             ' Refreshes the grids after the tables have been emptied.
             Module_Applicazioni.aggiorna_tabelle()
+            Lavoro_Nuovo = True
 
         End If
-    End Sub
+    End Function
 
 
 End Module

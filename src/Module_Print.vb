@@ -73,6 +73,8 @@ Module Module_Print
         End If
         
         pn.Dispose()
+        pn2.Dispose()
+        f1.Dispose()
 
     End Sub
 

@@ -6,6 +6,8 @@ Public Class def_Vincoli
 
     ' Variabile per le modifiche
     Dim modifica As Integer
+    ' Matrice dei vincoli com'era all'apertura della finestra, ripristinata dall'annullamento
+    Dim vincoli_salvati As DataTable
 
 #Region "Tasti OK - Cancel nella form Vincoli "
 
@@ -25,10 +27,18 @@ Public Class def_Vincoli
 
         ' Chiude la finestra Vincoli senza salvare le modifiche	
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
-        ' Only the main window's list stays unchanged here. The relation matrix already holds
-        ' every add, edit and delete made in this dialog, because compila_tabella writes it at
-        ' once.
+        ' The main window's list stays unchanged here, and def_Vincoli_FormClosed gives the
+        ' relation matrix back.
         Me.Close()
+    End Sub
+    ' Chiusura senza OK (Annulla, Esc o la X della finestra)
+    Private Sub def_Vincoli_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        ' The relation matrix, which compila_tabella writes at each add, edit and delete, goes
+        ' back to what it was when the dialog opened.
+        If Me.DialogResult <> Windows.Forms.DialogResult.OK Then
+            Main.DataSet_archivio_vincoli.Tables(0).Clear()
+            Main.DataSet_archivio_vincoli.Tables(0).Merge(vincoli_salvati)
+        End If
     End Sub
 
 #End Region
@@ -73,8 +83,12 @@ Public Class def_Vincoli
 
         seleziona_riga = DataGridView_vincoli.CurrentRow.Index
         ' The edited row is passed as the exception so it is not reported as a duplicate of
-        ' itself.
+        ' itself, and its old relation is left out of the matrix while the new one is checked.
+        Dim vincolo_precedente As Object = DataGridView_vincoli(1, seleziona_riga).Value
+        DataGridView_vincoli(1, seleziona_riga).Value = ""
+        compila_tabella()
         verifica = verifica_vincolo(seleziona_riga)
+        DataGridView_vincoli(1, seleziona_riga).Value = vincolo_precedente
 
         If verifica = 1 Then
 
@@ -82,9 +96,8 @@ Public Class def_Vincoli
             DataGridView_vincoli(1, seleziona_riga).Value = ComboBox_vincolo.SelectedItem
             DataGridView_vincoli(2, seleziona_riga).Value = ComboBox_carico2.SelectedItem
 
-            compila_tabella()
-
         End If
+        compila_tabella()
 
     End Sub
     ' Tasto di eliminazione vincoli
@@ -125,6 +138,7 @@ Public Class def_Vincoli
 
         ' Resettaggio variabile modifiche (0 = nessuna modifica, 1 = modifica)
         modifica = 0
+        vincoli_salvati = Main.DataSet_archivio_vincoli.Tables(0).Copy()
 
         ' Crea la comboBox da cui scegliere i carichi presenti sul sistema
         carica_carichi()

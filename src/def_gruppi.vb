@@ -189,7 +189,7 @@ Public Class def_gruppi
 
         ' The whole matrix is cleared, not just the rows of the current loads, so rows left from
         ' an earlier group cannot carry over.
-        For indice = 1 To 1000
+        For indice = 1 To 1001
             listacarichi(indice - 1, 0) = 0
             listacarichi(indice - 1, 1) = 0
         Next
@@ -375,11 +375,11 @@ Public Class def_gruppi
     ''' </summary>
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
 
+        ' A selection cleared by the handlers of the other lists clears nothing in turn, so the
+        ' load just picked there stays selected.
+        If ListBox1.SelectedIndex = -1 Then Exit Sub
         ListBox2.SelectedIndex = -1
         ListBox3.SelectedIndex = -1
-        ' Clearing the other selections can run the ListBox2 handler, which enables these
-        ' controls. Disabling them after the clear keeps them off while an excluded load is
-        ' selected.
         Button3.Enabled = False
         TextBox2.Enabled = False
 
@@ -390,6 +390,7 @@ Public Class def_gruppi
     ''' </summary>
     Private Sub ListBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox2.SelectedIndexChanged
 
+        If ListBox2.SelectedIndex = -1 Then Exit Sub
         ListBox1.SelectedIndex = -1
         ' Coefficients are found by position, so this index must stay equal to the one in
         ' ListBox2.
@@ -404,6 +405,7 @@ Public Class def_gruppi
     ''' </summary>
     Private Sub ListBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox3.SelectedIndexChanged
 
+        If ListBox3.SelectedIndex = -1 Then Exit Sub
         ListBox1.SelectedIndex = -1
         ListBox2.SelectedIndex = ListBox3.SelectedIndex
         Button3.Enabled = True

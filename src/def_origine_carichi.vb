@@ -99,7 +99,7 @@ Public Class def_origine_carichi
     Sub new_origini()
         ListBox1.Items.Clear()
         ListBox2.Items.Clear()
-        For indice = 1 To 1000
+        For indice = 1 To 1001
             listacarichi(indice - 1) = 0
         Next
         ' The column count equals the index that Add_origine's new column will get.

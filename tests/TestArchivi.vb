@@ -35,7 +35,18 @@ Public Class TestArchivi
     End Sub
 
     <Fact>
-    Public Sub Giu_sposta_un_origine_anche_con_piu_origini_che_carichi()
+    Public Sub Su_e_giu_senza_righe_non_fanno_nulla()
+        UI(Sub()
+               Nuovo_progetto()
+               For Each tasto In {Main.Button4, Main.Button5, Main.Button13, Main.Button9, Main.Button16, Main.Button15}
+                   tasto.PerformClick()
+               Next
+               Assert.Equal(0, Main.DataGridView_carichi.Rows.Count)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Giu_sposta_origini_e_gruppi_anche_quando_sono_piu_dei_carichi()
         UI(Sub()
                Nuovo_progetto()
                Aggiungi_carico("Q1", 0, 2)
@@ -49,6 +60,15 @@ Public Class TestArchivi
                Assert.Equal("Origine3", Main.DataGridView_origine(1, 1).Value)
                Assert.Equal("Q1, Q2, ", Main.DataGridView_origine(2, 1).Value)
                Assert.Equal(2, Main.DataGridView_origine.CurrentRow.Index)
+
+               For Each nome In {"A", "B", "C", "D"}
+                   Aggiungi_gruppo(nome, "Q1")
+               Next
+               Main.DataGridView_gruppi.CurrentCell = Main.DataGridView_gruppi(1, 2)
+               Main.Button15.PerformClick()
+               Assert.Equal({"A", "B", "D", "C"}, Enumerable.Range(0, 4).Select(Function(j) Main.DataSet_archivio_gruppi.Tables(0).Rows(0).Item(j)))
+               Assert.Equal("D", Main.DataGridView_gruppi(1, 2).Value)
+               Assert.Equal(3, Main.DataGridView_gruppi.CurrentRow.Index)
            End Sub)
     End Sub
 

@@ -35,7 +35,7 @@ Public Class TestEsportazioni
                Assert.Equal(29, f.Count)
                Assert.Contains("Q2", f("Carichi"))
                Assert.Contains("Traffico", f("Origini"))
-               Assert.Contains("Solaio", f("Guppi"))
+               Assert.Contains("Solaio", f("Gruppi"))
                Assert.Contains("Q2" & vbTab & "-1", f("Vincoli"))
                Assert.StartsWith("GRUPPI" & vbTab & "ANALISI", f("Analisi"))
                Dim righe = f("Numeriche_comb_STR").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
@@ -74,7 +74,7 @@ Public Class TestEsportazioni
                    tabella.PerformClick()
                Next
                Dim f = Fogli(cartella)
-               Assert.Equal({"Analisi", "Carichi", "Guppi", "Origini", "Vincoli"}, f.Keys.OrderBy(Function(k) k))
+               Assert.Equal({"Analisi", "Carichi", "Gruppi", "Origini", "Vincoli"}, f.Keys.OrderBy(Function(k) k))
                Assert.Contains("Solaio" & vbTab & "X" & vbTab & "X", f("Analisi"))
            End Sub)
     End Sub
@@ -89,7 +89,12 @@ Public Class TestEsportazioni
                Rispondi(Of COMB.Dialog_Export_Word)(Sub(d)
                                                         d.CheckBox_All.Checked = True
                                                         d.CheckBox_All.Checked = False
-                                                        d.TreeView1.SelectedNode = d.TreeView1.Nodes(1).Nodes(2).Nodes(1)
+                                                        ' A click on a partly ticked node unticks all that is below it
+                                                        Dim nodi = d.TreeView1.Nodes
+                                                        For Each nodo In {nodi(1).Nodes(1).Nodes(0), nodi(1), nodi(1).Nodes(0).Nodes(0), nodi(1).Nodes(0),
+                                                                          nodi(0).Nodes(0), nodi(0), nodi(1).Nodes(2).Nodes(1)}
+                                                            d.TreeView1.SelectedNode = nodo
+                                                        Next
                                                         d.Button1.PerformClick()
                                                     End Sub)
                Main.ToolStripButton10.PerformClick()

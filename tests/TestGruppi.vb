@@ -20,10 +20,16 @@ Public Class TestGruppi
                Assert.Equal("1.5", Main.DataSet_archivio_gruppi.Tables(1).Rows(2).Item(0))
                Aggiungi_gruppo("Vento", "Q1")
 
-               ' Modifica: Vento is renamed Tetto and takes G1 as well
+               ' Modifica: Vento is renamed Tetto, Q1 takes 2 and G1 comes in; each pick moves from a
+               ' pick in the other list
                Main.DataGridView_gruppi.CurrentCell = Main.DataGridView_gruppi(1, 1)
                Rispondi(Of COMB.def_gruppi)(Sub(d)
                                                 d.TextBox_nome_gruppo.Text = "Tetto"
+                                                d.ListBox1.SelectedItem = "G1"
+                                                d.ListBox2.SelectedItem = "Q1"
+                                                d.TextBox2.Text = "2"
+                                                d.Button3.PerformClick()
+                                                d.ListBox2.SelectedItem = "Q1"
                                                 d.ListBox1.SelectedItem = "G1"
                                                 d.Button1.PerformClick()
                                                 d.OK_Button.PerformClick()
@@ -37,7 +43,7 @@ Public Class TestGruppi
                Main.DataGridView_gruppi.CurrentCell = Main.DataGridView_gruppi(1, 1)
                Main.Button16.PerformClick()
                Assert.Equal("Tetto", Main.DataGridView_gruppi(1, 0).Value)
-               Assert.Equal("1", Main.DataSet_archivio_gruppi.Tables(1).Rows(2).Item(0))
+               Assert.Equal("2", Main.DataSet_archivio_gruppi.Tables(1).Rows(2).Item(0))
                Assert.Equal("1.5", Main.DataSet_archivio_gruppi.Tables(1).Rows(2).Item(1))
                Assert.Equal("0", Main.DataSet_archivio_analisi.Tables(0).Rows(0).Item(7))
                ' Giù: back again
@@ -51,7 +57,7 @@ Public Class TestGruppi
                Main.Button12.PerformClick()
                Assert.Equal(1, Main.DataGridView_gruppi.Rows.Count)
                Assert.Equal("Tetto", Main.DataSet_archivio_gruppi.Tables(0).Rows(0).Item(0))
-               Assert.Equal("1", Main.DataSet_archivio_gruppi.Tables(1).Rows(2).Item(0))
+               Assert.Equal("2", Main.DataSet_archivio_gruppi.Tables(1).Rows(2).Item(0))
                Assert.Equal("Tetto, ", Main.DataGridView_carichi(5, 1).Value)
            End Sub)
     End Sub

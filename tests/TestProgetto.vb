@@ -37,7 +37,15 @@ Public Class TestProgetto
                Next
                Assert.Equal({"Nessun carico definito", "Nessuna origine definita", "Nessun gruppo definito", "Nessun carico definito"}, Messaggi)
 
-               Aggiungi_carico("G1", 0, 0)
+               ' G1 uses neither γ of EQU, STR and GEO: the table shows a dash for each
+               Rispondi(Of COMB.def_Load)(Sub(d)
+                                              d.TextBox_nome_carico.Text = "G1"
+                                              For Each casella In {d.CheckBox_EQU_min, d.CheckBox_EQU_max, d.CheckBox_STR_min, d.CheckBox_STR_max, d.CheckBox_GEO_min, d.CheckBox_GEO_max}
+                                                  casella.Checked = False
+                                              Next
+                                              d.Button1.PerformClick()
+                                          End Sub)
+               Main.Button1.PerformClick()
                Aggiungi_carico("Q1", 0, 2)
                For Each principale In {True, False}
                    Rispondi(Of COMB.def_Load)(Sub(d)
@@ -56,6 +64,8 @@ Public Class TestProgetto
                                                  Assert.Equal("Gruppo1", d.DataGridView_carichi(5, 1).Value)
                                                  Assert.Equal({"Permanente", "Princ/Sec", "Principale", "Secondario"},
                                                               Enumerable.Range(0, 4).Select(Function(i) d.DataGridView_carichi(19, i).Value))
+                                                 Assert.Equal({"-", "-", "-", "-", "-", "-"}, Enumerable.Range(8, 6).Select(Function(j) d.DataGridView_carichi(j, 0).Value))
+                                                 Assert.Equal("1.5", d.DataGridView_carichi(11, 1).Value)
                                                  d.OK_Button.PerformClick()
                                              End Sub)
                Main.ToolStripButton2.PerformClick()
@@ -138,6 +148,12 @@ Public Class TestProgetto
                Rispondi(Sub(f) f.DialogResult = DialogResult.Cancel)
                Main.NuovoToolStripButton.PerformClick()
                Assert.Equal(3, Main.DataGridView_carichi.Rows.Count)
+               ' and so does Apri: Annulla keeps the project and the file it was saved to
+               Main.OpenFileDialog1.FileName = Dati("esempio.cmb")
+               Rispondi(Sub(f) f.DialogResult = DialogResult.Cancel)
+               Gestore("OpenFileDialog1_FileOk", Main.OpenFileDialog1, New ComponentModel.CancelEventArgs())
+               Assert.Equal(3, Main.DataGridView_carichi.Rows.Count)
+               Assert.Equal("COMB 1.0 - " & file, Main.Text)
                Nuovo_progetto()
                Assert.Equal(0, Main.DataGridView_carichi.Rows.Count)
                Main.DataSet_archivio_dati.Tables(0).Rows.Clear()
@@ -158,6 +174,32 @@ Public Class TestProgetto
            End Sub)
         IO.File.Delete(file)
         IO.File.Delete(file & ".old")
+    End Sub
+
+    <Fact>
+    Public Sub Apri_un_file_senza_dati_di_progetto_non_tiene_quelli_del_progetto_di_prima()
+        Dim file = File_temporaneo(".cmb")
+        Dim testo = IO.File.ReadAllText(Dati("esempio.cmb"))
+        IO.File.WriteAllText(file, testo.Substring(0, testo.IndexOf("---Dati:")))
+        UI(Sub()
+               Nuovo_progetto()
+               Aggiungi_carico("G1", 0, 0)
+               Aggiungi_carico("Q1", 0, 2)
+               Aggiungi_gruppo("A", "G1")
+               Aggiungi_gruppo("B", "Q1")
+               Main.DataSet_archivio_dati.Tables(0).Rows.Clear()
+               Main.DataSet_archivio_dati.Tables(0).Rows.Add()
+               Main.DataSet_archivio_dati.Tables(0).Rows(0).Item(1) = "Pisa"
+               Main.OpenFileDialog1.FileName = file
+               Conferma()
+               Gestore("OpenFileDialog1_FileOk", Main.OpenFileDialog1, New ComponentModel.CancelEventArgs())
+               Assert.Equal("16 16 8 2 3 4 2 0 51", Conteggi())
+               Assert.Equal(0, Main.DataSet_archivio_dati.Tables(0).Rows.Count)
+               ' the coefficients of the groups are laid out like their flags, with nothing left from before
+               Assert.Equal(1, Main.DataSet_archivio_gruppi.Tables(1).Columns.Count)
+               Assert.Equal(6, Main.DataSet_archivio_gruppi.Tables(1).Rows.Count)
+           End Sub)
+        IO.File.Delete(file)
     End Sub
 
     <Fact>

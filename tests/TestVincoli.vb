@@ -33,6 +33,17 @@ Public Class TestVincoli
                Assert.Equal(1, Main.DataGridView_vincoli.Rows.Count)
                Assert.Equal("-", Main.DataGridView_carichi(6, 0).Value)
                Assert.Equal("", Main.DataSet_archivio_vincoli.Tables(0).Rows(1).Item(0))
+
+               ' Annulla leaves the constraints as they were
+               Rispondi(Of COMB.def_Vincoli)(Sub(d)
+                                                 Scegli_vincolo(d, 0, 0, 1)
+                                                 d.Button_add_vincolo.PerformClick()
+                                                 d.Cancel_Button.PerformClick()
+                                             End Sub)
+               Main.Button14.PerformClick()
+               Assert.Equal(1, Main.DataGridView_vincoli.Rows.Count)
+               Assert.Equal("", Main.DataSet_archivio_vincoli.Tables(0).Rows(1).Item(0))
+               Assert.Equal("-1", Main.DataSet_archivio_vincoli.Tables(0).Rows(2).Item(1))
            End Sub)
     End Sub
 
