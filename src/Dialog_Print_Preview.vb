@@ -15,14 +15,12 @@ Public Class Dialog_Print_Preview
     Dim controllore As New System.Drawing.Printing.StandardPrintController
 
     Private Sub Dialog_Print_Preview_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        Main.PrintDocument1.PrintController = controllore
         If Me.Visible Then
-            Main.PrintDocument1.PrintController = controllore
             NumericUpDown_pagina.Value = 1
             PrintPreviewControl1.StartPage = 0
             PrintPreviewControl1.Document = Main.PrintDocument1
             PrintPreviewControl1.InvalidatePreview()
-        Else
-            Main.PrintDocument1.PrintController = controllore
         End If
     End Sub
 
