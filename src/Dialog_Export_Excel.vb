@@ -58,7 +58,7 @@ Public Class Dialog_Export_Excel
         Me.Close()
     End Sub
 
-    Private Sub SaveFileDialog1_FileOk(ByVal sender As Object, ByVal e As CancelEventArgs) Handles SaveExcel.FileOk
+    Private Sub SaveExcel_FileOk(ByVal sender As Object, ByVal e As CancelEventArgs) Handles SaveExcel.FileOk
         filename = SaveExcel.FileName
         Me.Close()
     End Sub

@@ -23,10 +23,9 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
-    ''' Runs on CellContentClick, so a single click on cell content opens the editor, whatever the
-    ''' handler's name says.
+    ''' A single click on cell content opens the editor.
     ''' </summary>
-    Private Sub DataGridView_carichi_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView_carichi.CellContentClick
+    Private Sub DataGridView_carichi_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView_carichi.CellContentClick
         ' def_Load is reused between openings, so it is cleared first, even when the checks below
         ' exit early.
         def_Load.clear_def_Load()

@@ -407,10 +407,9 @@ residuo:
 
     End Sub
 
-    Private Sub DataGridView_vincoli_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView_vincoli.CellContentClick
+    Private Sub DataGridView_vincoli_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView_vincoli.CellContentClick
 
-        ' Runs on a single click on cell content, as wired by Handles. A constraint pairs two
-        ' loads, so with fewer than two loads only a message is shown.
+        ' A constraint pairs two loads, so with fewer than two loads only a message is shown.
         If DataGridView_carichi.Rows.Count >= 2 Then
             def_Vincoli.clear_def_vincoli()
             def_Vincoli.carica_tabella()

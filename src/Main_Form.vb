@@ -111,7 +111,7 @@ Partial Public Class Main
     End Sub
 
     Private Sub StampaToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StampaToolStripButton.Click
-        ' This must come before printing, because PrintDocument1_PrintPage_1 reads oggetto_stampa
+        ' This must come before printing, because PrintDocument1_PrintPage reads oggetto_stampa
         ' to decide what to draw.
         obj_stampa(0)
 
@@ -173,7 +173,7 @@ Partial Public Class Main
     ''' Value 0 draws the group table and 1 the combination table. Any other value draws nothing on
     ''' the page.
     ''' </summary>
-    Private Sub PrintDocument1_PrintPage_1(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         If oggetto_stampa = 0 Then
             'stampa gruppi
             stampa(e)

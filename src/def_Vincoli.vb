@@ -46,7 +46,7 @@ Public Class def_Vincoli
 #Region "Gestione tabella vincoli"
 
     ' Tasto di aggiunta vincolo
-    Private Sub Button_add_load_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_add_vincolo.Click
+    Private Sub Button_add_vincolo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_add_vincolo.Click
 
         Dim seleziona_riga, riga_da_verificare As Integer
         Dim verifica As Object
@@ -101,7 +101,7 @@ Public Class def_Vincoli
 
     End Sub
     ' Tasto di eliminazione vincoli
-    Private Sub Button_delete_load_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_delete_vincolo.Click
+    Private Sub Button_delete_vincolo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_delete_vincolo.Click
 
         Dim seleziona_riga As Integer
 
