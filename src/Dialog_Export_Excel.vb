@@ -81,32 +81,32 @@ Public Class Dialog_Export_Excel
         Dim n_fogli As Integer
         ' A new Excel instance is started for each export. It stays hidden until every sheet is
         ' written, then is made visible with the workbook left open.
-        Dim Microsoft_Office_Interop_Excel As Microsoft.Office.Interop.Excel.Application = Nothing
+        Dim ExcelApp As Microsoft.Office.Interop.Excel.Application = Nothing
         ' Without Excel the creation throws, and the check below finds nothing.
         Try
-            Microsoft_Office_Interop_Excel = New Microsoft.Office.Interop.Excel.Application
-            Microsoft_Office_Interop_Excel.Visible = False
-            Microsoft_Office_Interop_Excel.Workbooks.Add()
+            ExcelApp = New Microsoft.Office.Interop.Excel.Application
+            ExcelApp.Visible = False
+            ExcelApp.Workbooks.Add()
         Catch ex As Runtime.InteropServices.COMException
-            Microsoft_Office_Interop_Excel = Nothing
+            ExcelApp = Nothing
         End Try
         Dim i_fogli As Integer
-        Dim i_input_1 As Integer
-        Dim i_output_1 As Integer
-        Dim i_output_2 As Integer
+        Dim indice_input As Integer
+        Dim indice_gruppo As Integer
+        Dim indice_stato As Integer
 
-        If Microsoft_Office_Interop_Excel Is Nothing Then
+        If ExcelApp Is Nothing Then
             MsgBox("Excel non installato!!", MsgBoxStyle.OkOnly, "Errore")
         Else
-            cartella = Microsoft_Office_Interop_Excel.ActiveWorkbook
+            cartella = ExcelApp.ActiveWorkbook
             'eliminazionde dei fogli inesistenti
-            Do Until Microsoft_Office_Interop_Excel.Worksheets.Count = 1
+            Do Until ExcelApp.Worksheets.Count = 1
                 ' Excel keeps at least one worksheet in a workbook, so deletion stops at one. That
                 ' remaining sheet becomes position 1 for the writers below.
-                Microsoft_Office_Interop_Excel.Worksheets(1).Delete()
+                ExcelApp.Worksheets(1).Delete()
             Loop
-            Microsoft_Office_Interop_Excel.Worksheets.Add()
-            Microsoft_Office_Interop_Excel.Worksheets(1).Delete()
+            ExcelApp.Worksheets.Add()
+            ExcelApp.Worksheets(1).Delete()
             'avviso maschera attesa
             Dialog_progressive_bar.Show()
             Dialog_progressive_bar.Text = "Generazione tabelle"
@@ -114,53 +114,53 @@ Public Class Dialog_Export_Excel
             Dialog_progressive_bar.ProgressBar1.Value = 0
             'calcolo numero di fogli da esportare
             'dati di input
-            For i_input_1 = 1 To 5
+            For indice_input = 1 To 5
                 ' Only leaf states in column 0 of i_input_1 and i_output_2 decide what is
                 ' exported; parent states only drive the tree icons. This count and the two write
                 ' loops below must test the same condition in the same order, because controllo
                 ' uses the count as sheet positions 1..n_fogli.
-                If Me.i_input_1(i_input_1 - 1, 0) = 2 Then
+                If Me.i_input_1(indice_input - 1, 0) = 2 Then
                     n_fogli = n_fogli + 1
                 End If
-            Next i_input_1
-            For i_output_1 = 1 To 3
-                For i_output_2 = 1 To 8
-                    If Me.i_output_2(i_output_1 - 1, i_output_2 - 1, 0) = 2 Then
+            Next indice_input
+            For indice_gruppo = 1 To 3
+                For indice_stato = 1 To 8
+                    If Me.i_output_2(indice_gruppo - 1, indice_stato - 1, 0) = 2 Then
                         n_fogli = n_fogli + 1
                     End If
-                Next i_output_2
-            Next i_output_1
+                Next indice_stato
+            Next indice_gruppo
             'aggiunta fogli mancanti
-            If Microsoft_Office_Interop_Excel.Worksheets.Count < n_fogli Then
+            If ExcelApp.Worksheets.Count < n_fogli Then
                 ' The upper bound is evaluated once, when the loop starts, so sheets added inside
                 ' it do not shorten the loop. Example: 7 ticked leaves and 1 existing sheet add 6.
                 ' With nothing ticked, n_fogli is 0, nothing is added and one blank sheet remains.
-                For i_fogli = 1 To n_fogli - Microsoft_Office_Interop_Excel.Worksheets.Count
-                    Microsoft_Office_Interop_Excel.Worksheets.Add()
+                For i_fogli = 1 To n_fogli - ExcelApp.Worksheets.Count
+                    ExcelApp.Worksheets.Add()
                 Next i_fogli
             End If
             'scrittura fogli di input
-            For i_input_1 = 1 To 5
-                If Me.i_input_1(i_input_1 - 1, 0) = 2 Then
+            For indice_input = 1 To 5
+                If Me.i_input_1(indice_input - 1, 0) = 2 Then
                     controllo = controllo + 1
                     ' Sheets are picked by position. The writers only rename them, which does not
                     ' move them, so position controllo still points at the next blank sheet.
-                    Microsoft_Office_Interop_Excel.Worksheets(controllo).Select()
-                    foglio = Microsoft_Office_Interop_Excel.ActiveSheet
+                    ExcelApp.Worksheets(controllo).Select()
+                    foglio = ExcelApp.ActiveSheet
                     'in base al tipo di tabella va chiamata la relativa funzione
-                    If i_input_1 = 1 Then
+                    If indice_input = 1 Then
                         'Carichi
                         Call excel_tabella_carichi(foglio)
-                    ElseIf i_input_1 = 2 Then
+                    ElseIf indice_input = 2 Then
                         'Origini
                         Call excel_tabella_origini(foglio)
-                    ElseIf i_input_1 = 3 Then
+                    ElseIf indice_input = 3 Then
                         'Gruppi
                         Call excel_tabella_gruppi(foglio)
-                    ElseIf i_input_1 = 4 Then
+                    ElseIf indice_input = 4 Then
                         'Vincoli
                         Call excel_tabella_vincoli(foglio)
-                    ElseIf i_input_1 = 5 Then
+                    ElseIf indice_input = 5 Then
                         'Analisi
                         Call excel_tabella_analisi(foglio)
                     End If
@@ -173,72 +173,72 @@ Public Class Dialog_Export_Excel
                     Dialog_progressive_bar.Label1.Text = percentuale / 100 & "%"
                     Dialog_progressive_bar.ProgressBar1.Value = (controllo * 100) / n_fogli
                 End If
-            Next i_input_1
+            Next indice_input
             'scrittura fogli di output
-            For i_output_1 = 1 To 3
-                For i_output_2 = 1 To 8
-                    If Me.i_output_2(i_output_1 - 1, i_output_2 - 1, 0) = 2 Then
+            For indice_gruppo = 1 To 3
+                For indice_stato = 1 To 8
+                    If Me.i_output_2(indice_gruppo - 1, indice_stato - 1, 0) = 2 Then
                         controllo = controllo + 1
-                        Microsoft_Office_Interop_Excel.Worksheets(controllo).Select()
-                        foglio = Microsoft_Office_Interop_Excel.ActiveSheet
+                        ExcelApp.Worksheets(controllo).Select()
+                        foglio = ExcelApp.ActiveSheet
                         'in base al tipo di tabella va chiamata la relativa funzione
-                        If i_output_1 = 1 Then
+                        If indice_gruppo = 1 Then
                             'indici di combinazione
-                            If i_output_2 = 1 Then
-                                ' The grid and suffix chosen for each i_output_2 index must follow
+                            If indice_stato = 1 Then
+                                ' The grid and suffix chosen for each indice_stato must follow
                                 ' the order of the limit-state nodes in the tree.
                                 Call excel_tabella_indici(foglio, Dialog_Combinazioni.DataGridView_COMB_EQU, "indici_EQU")
-                            ElseIf i_output_2 = 2 Then
+                            ElseIf indice_stato = 2 Then
                                 Call excel_tabella_indici(foglio, Dialog_Combinazioni.DataGridView_COMB_STR, "indici_STR")
-                            ElseIf i_output_2 = 3 Then
+                            ElseIf indice_stato = 3 Then
                                 Call excel_tabella_indici(foglio, Dialog_Combinazioni.DataGridView_COMB_GEO, "indici_GEO")
-                            ElseIf i_output_2 = 4 Then
+                            ElseIf indice_stato = 4 Then
                                 Call excel_tabella_indici(foglio, Dialog_Combinazioni.DataGridView_COMB_QP, "indici_QP")
-                            ElseIf i_output_2 = 5 Then
+                            ElseIf indice_stato = 5 Then
                                 Call excel_tabella_indici(foglio, Dialog_Combinazioni.DataGridView_COMB_FR, "indici_FR")
-                            ElseIf i_output_2 = 6 Then
+                            ElseIf indice_stato = 6 Then
                                 Call excel_tabella_indici(foglio, Dialog_Combinazioni.DataGridView_COMB_CAR, "indici_CAR")
-                            ElseIf i_output_2 = 7 Then
+                            ElseIf indice_stato = 7 Then
                                 Call excel_tabella_indici(foglio, Dialog_Combinazioni.DataGridView_COMB_SIS, "indici_SIS")
-                            ElseIf i_output_2 = 8 Then
+                            ElseIf indice_stato = 8 Then
                                 Call excel_tabella_indici(foglio, Dialog_Combinazioni.DataGridView_COMB_ECC, "indici_ECC")
                             End If
-                        ElseIf i_output_1 = 2 Then
+                        ElseIf indice_gruppo = 2 Then
                             'Combinazioni algebriche
-                            If i_output_2 = 1 Then
+                            If indice_stato = 1 Then
                                 Call excel_tabella_algebriche(foglio, Dialog_Combinazioni.DataGridView_COMB_EQU, "alg_EQU")
-                            ElseIf i_output_2 = 2 Then
+                            ElseIf indice_stato = 2 Then
                                 Call excel_tabella_algebriche(foglio, Dialog_Combinazioni.DataGridView_COMB_STR, "alg_STR")
-                            ElseIf i_output_2 = 3 Then
+                            ElseIf indice_stato = 3 Then
                                 Call excel_tabella_algebriche(foglio, Dialog_Combinazioni.DataGridView_COMB_GEO, "alg_GEO")
-                            ElseIf i_output_2 = 4 Then
+                            ElseIf indice_stato = 4 Then
                                 Call excel_tabella_algebriche(foglio, Dialog_Combinazioni.DataGridView_COMB_QP, "alg_QP")
-                            ElseIf i_output_2 = 5 Then
+                            ElseIf indice_stato = 5 Then
                                 Call excel_tabella_algebriche(foglio, Dialog_Combinazioni.DataGridView_COMB_FR, "alg_FR")
-                            ElseIf i_output_2 = 6 Then
+                            ElseIf indice_stato = 6 Then
                                 Call excel_tabella_algebriche(foglio, Dialog_Combinazioni.DataGridView_COMB_CAR, "alg_CAR")
-                            ElseIf i_output_2 = 7 Then
+                            ElseIf indice_stato = 7 Then
                                 Call excel_tabella_algebriche(foglio, Dialog_Combinazioni.DataGridView_COMB_SIS, "alg_SIS")
-                            ElseIf i_output_2 = 8 Then
+                            ElseIf indice_stato = 8 Then
                                 Call excel_tabella_algebriche(foglio, Dialog_Combinazioni.DataGridView_COMB_ECC, "alg_ECC")
                             End If
-                        ElseIf i_output_1 = 3 Then
+                        ElseIf indice_gruppo = 3 Then
                             'Combinazoni numeriche
-                            If i_output_2 = 1 Then
+                            If indice_stato = 1 Then
                                 Call excel_tabella_numeriche(foglio, Dialog_Combinazioni.DataGridView_COMB_EQU, "comb_EQU")
-                            ElseIf i_output_2 = 2 Then
+                            ElseIf indice_stato = 2 Then
                                 Call excel_tabella_numeriche(foglio, Dialog_Combinazioni.DataGridView_COMB_STR, "comb_STR")
-                            ElseIf i_output_2 = 3 Then
+                            ElseIf indice_stato = 3 Then
                                 Call excel_tabella_numeriche(foglio, Dialog_Combinazioni.DataGridView_COMB_GEO, "comb_GEO")
-                            ElseIf i_output_2 = 4 Then
+                            ElseIf indice_stato = 4 Then
                                 Call excel_tabella_numeriche(foglio, Dialog_Combinazioni.DataGridView_COMB_QP, "comb_QP")
-                            ElseIf i_output_2 = 5 Then
+                            ElseIf indice_stato = 5 Then
                                 Call excel_tabella_numeriche(foglio, Dialog_Combinazioni.DataGridView_COMB_FR, "comb_FR")
-                            ElseIf i_output_2 = 6 Then
+                            ElseIf indice_stato = 6 Then
                                 Call excel_tabella_numeriche(foglio, Dialog_Combinazioni.DataGridView_COMB_CAR, "comb_CAR")
-                            ElseIf i_output_2 = 7 Then
+                            ElseIf indice_stato = 7 Then
                                 Call excel_tabella_numeriche(foglio, Dialog_Combinazioni.DataGridView_COMB_SIS, "comb_SIS")
-                            ElseIf i_output_2 = 8 Then
+                            ElseIf indice_stato = 8 Then
                                 Call excel_tabella_numeriche(foglio, Dialog_Combinazioni.DataGridView_COMB_ECC, "comb_ECC")
                             End If
                         End If
@@ -247,12 +247,12 @@ Public Class Dialog_Export_Excel
                         Dialog_progressive_bar.Label1.Text = percentuale / 100 & "%"
                         Dialog_progressive_bar.ProgressBar1.Value = (controllo * 100) / n_fogli
                     End If
-                Next i_output_2
-            Next i_output_1
+                Next indice_stato
+            Next indice_gruppo
             Dialog_progressive_bar.Close()
-            Microsoft_Office_Interop_Excel.DisplayAlerts = False
-            Microsoft_Office_Interop_Excel.DisplayAlerts = True
-            Microsoft_Office_Interop_Excel.Visible = True
+            ExcelApp.DisplayAlerts = False
+            ExcelApp.DisplayAlerts = True
+            ExcelApp.Visible = True
         End If
     End Sub
 
@@ -857,9 +857,9 @@ Public Class Dialog_Export_Excel
     'FUNZIONI PER SELEZIONE 
     'Selezione lista immagini
     Public Sub CheckBox_All_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_All.CheckedChanged
-        Dim i_input_1 As Integer
-        Dim i_output_1 As Integer
-        Dim i_output_2 As Integer
+        Dim indice_input As Integer
+        Dim indice_gruppo As Integer
+        Dim indice_stato As Integer
         ' Both columns get the same value, so the next combinazioni pass sees no flip and no
         ' cascade follows from this change. Only the icons are redrawn.
         If CheckBox_All.Checked Then
@@ -870,21 +870,21 @@ Public Class Dialog_Export_Excel
             i_output_0(0, 0) = 2
             i_output_0(0, 1) = 2
             '2 livello
-            For i_input_1 = 1 To 5
-                Me.i_input_1(i_input_1 - 1, 0) = 2
-                Me.i_input_1(i_input_1 - 1, 1) = 2
-            Next i_input_1
-            For i_output_1 = 1 To 3
-                Me.i_output_1(i_output_1 - 1, 0) = 2
-                Me.i_output_1(i_output_1 - 1, 1) = 2
-            Next i_output_1
+            For indice_input = 1 To 5
+                Me.i_input_1(indice_input - 1, 0) = 2
+                Me.i_input_1(indice_input - 1, 1) = 2
+            Next indice_input
+            For indice_gruppo = 1 To 3
+                Me.i_output_1(indice_gruppo - 1, 0) = 2
+                Me.i_output_1(indice_gruppo - 1, 1) = 2
+            Next indice_gruppo
             '3 livello
-            For i_output_1 = 1 To 3
-                For i_output_2 = 1 To 8
-                    Me.i_output_2(i_output_1 - 1, i_output_2 - 1, 0) = 2
-                    Me.i_output_2(i_output_1 - 1, i_output_2 - 1, 1) = 2
-                Next i_output_2
-            Next i_output_1
+            For indice_gruppo = 1 To 3
+                For indice_stato = 1 To 8
+                    Me.i_output_2(indice_gruppo - 1, indice_stato - 1, 0) = 2
+                    Me.i_output_2(indice_gruppo - 1, indice_stato - 1, 1) = 2
+                Next indice_stato
+            Next indice_gruppo
         ElseIf Not CheckBox_All.Checked Then
             'deseleziona tutto
             '1 livello
@@ -893,21 +893,21 @@ Public Class Dialog_Export_Excel
             i_output_0(0, 0) = 0
             i_output_0(0, 1) = 0
             '2 livello
-            For i_input_1 = 1 To 5
-                Me.i_input_1(i_input_1 - 1, 0) = 0
-                Me.i_input_1(i_input_1 - 1, 1) = 0
-            Next i_input_1
-            For i_output_1 = 1 To 3
-                Me.i_output_1(i_output_1 - 1, 0) = 0
-                Me.i_output_1(i_output_1 - 1, 1) = 0
-            Next i_output_1
+            For indice_input = 1 To 5
+                Me.i_input_1(indice_input - 1, 0) = 0
+                Me.i_input_1(indice_input - 1, 1) = 0
+            Next indice_input
+            For indice_gruppo = 1 To 3
+                Me.i_output_1(indice_gruppo - 1, 0) = 0
+                Me.i_output_1(indice_gruppo - 1, 1) = 0
+            Next indice_gruppo
             '3 livello
-            For i_output_1 = 1 To 3
-                For i_output_2 = 1 To 8
-                    Me.i_output_2(i_output_1 - 1, i_output_2 - 1, 0) = 0
-                    Me.i_output_2(i_output_1 - 1, i_output_2 - 1, 1) = 0
-                Next i_output_2
-            Next i_output_1
+            For indice_gruppo = 1 To 3
+                For indice_stato = 1 To 8
+                    Me.i_output_2(indice_gruppo - 1, indice_stato - 1, 0) = 0
+                    Me.i_output_2(indice_gruppo - 1, indice_stato - 1, 1) = 0
+                Next indice_stato
+            Next indice_gruppo
         End If
         'carica immagini
         Call carica_immagini()
@@ -1257,32 +1257,32 @@ Public Class Dialog_Export_Excel
     End Sub
 
     Public Sub carica_immagini()
-        Dim i_input_1 As Integer
-        Dim i_output_1 As Integer
-        Dim i_output_2 As Integer
+        Dim indice_input As Integer
+        Dim indice_gruppo As Integer
+        Dim indice_stato As Integer
         '1 livello
         TreeView1.Nodes(0).SelectedImageIndex = i_input_0(0, 0)
         ' Both indices are set because a selected node draws SelectedImageIndex. Setting only
         ' ImageIndex would show the TreeView default (0, unticked) on the selected node.
         TreeView1.Nodes(0).ImageIndex = i_input_0(0, 0)
-        For i_input_1 = 1 To 5
+        For indice_input = 1 To 5
             ' The order of the child nodes in the designer is what ties a state row to its node
             ' and, through Salvaexcel, to its table.
-            TreeView1.Nodes(0).Nodes(i_input_1 - 1).SelectedImageIndex = Me.i_input_1(i_input_1 - 1, 0)
-            TreeView1.Nodes(0).Nodes(i_input_1 - 1).ImageIndex = Me.i_input_1(i_input_1 - 1, 0)
-        Next i_input_1
+            TreeView1.Nodes(0).Nodes(indice_input - 1).SelectedImageIndex = Me.i_input_1(indice_input - 1, 0)
+            TreeView1.Nodes(0).Nodes(indice_input - 1).ImageIndex = Me.i_input_1(indice_input - 1, 0)
+        Next indice_input
         TreeView1.Nodes(1).SelectedImageIndex = i_output_0(0, 0)
         TreeView1.Nodes(1).ImageIndex = i_output_0(0, 0)
-        For i_output_1 = 1 To 3
-            TreeView1.Nodes(1).Nodes(i_output_1 - 1).SelectedImageIndex = Me.i_output_1(i_output_1 - 1, 0)
-            TreeView1.Nodes(1).Nodes(i_output_1 - 1).ImageIndex = Me.i_output_1(i_output_1 - 1, 0)
-        Next i_output_1
-        For i_output_1 = 1 To 3
-            For i_output_2 = 1 To 8
-                TreeView1.Nodes(1).Nodes(i_output_1 - 1).Nodes(i_output_2 - 1).SelectedImageIndex = Me.i_output_2(i_output_1 - 1, i_output_2 - 1, 0)
-                TreeView1.Nodes(1).Nodes(i_output_1 - 1).Nodes(i_output_2 - 1).ImageIndex = Me.i_output_2(i_output_1 - 1, i_output_2 - 1, 0)
-            Next i_output_2
-        Next i_output_1
+        For indice_gruppo = 1 To 3
+            TreeView1.Nodes(1).Nodes(indice_gruppo - 1).SelectedImageIndex = Me.i_output_1(indice_gruppo - 1, 0)
+            TreeView1.Nodes(1).Nodes(indice_gruppo - 1).ImageIndex = Me.i_output_1(indice_gruppo - 1, 0)
+        Next indice_gruppo
+        For indice_gruppo = 1 To 3
+            For indice_stato = 1 To 8
+                TreeView1.Nodes(1).Nodes(indice_gruppo - 1).Nodes(indice_stato - 1).SelectedImageIndex = Me.i_output_2(indice_gruppo - 1, indice_stato - 1, 0)
+                TreeView1.Nodes(1).Nodes(indice_gruppo - 1).Nodes(indice_stato - 1).ImageIndex = Me.i_output_2(indice_gruppo - 1, indice_stato - 1, 0)
+            Next indice_stato
+        Next indice_gruppo
     End Sub
 
 End Class

@@ -349,12 +349,12 @@ Partial Public Class Dialog_Load
             ' Questo ciclo serve anche per cancellare tutti i fogli di lavoro in eccesso
             ' .Add aggiunge il foglio di lavoro prima di 1 cioè come primo foglio di lavoro
             ' .Delete cancella 1 cioè il primo foglio
-            Dim appoggio As Integer
-            appoggio = 1
-            ' appoggio is the number of sheets the export needs. Any missing sheets are added
+            Dim n_fogli As Integer
+            n_fogli = 1
+            ' n_fogli is the number of sheets the export needs. Any missing sheets are added
             ' here.
-            If newExcel.Worksheets.Count < appoggio Then
-                For index As Integer = 1 To appoggio - newExcel.Worksheets.Count
+            If newExcel.Worksheets.Count < n_fogli Then
+                For index As Integer = 1 To n_fogli - newExcel.Worksheets.Count
                     newExcel.Worksheets.Add()
                 Next
             End If

@@ -76,7 +76,7 @@ Public Class Dialog_gruppi
         Dim oExcel As Excel.Application = Nothing
         Dim oBook As Excel.Workbook
         Dim oSheet As Excel.Worksheet
-        Dim numCarichi As Integer
+        Dim n_fogli As Integer
 
         ' Without Excel the creation throws, and the check below finds nothing.
         Try
@@ -107,11 +107,11 @@ Public Class Dialog_gruppi
             oExcel.Worksheets(1).Delete()
 
 
-            numCarichi = 1
+            n_fogli = 1
 
 
-            If oExcel.Worksheets.Count < numCarichi Then
-                For i As Integer = 1 To numCarichi - oExcel.Worksheets.Count
+            If oExcel.Worksheets.Count < n_fogli Then
+                For i As Integer = 1 To n_fogli - oExcel.Worksheets.Count
                     oExcel.Worksheets.Add()
                 Next
             End If

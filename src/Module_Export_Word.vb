@@ -183,9 +183,9 @@ Module Module_Export_Word
         ' Scaling by 10000 and then dividing by 100 shows the percentage with two decimals.
         ' For example, 2 of 3 gives 6666.67, which is stored as 6667 and shown as 66.67%. A
         ' totale_step of zero makes this conversion overflow.
-        Dim em As Integer = (n_step / totale_step) * 10000
+        Dim percentuale As Integer = (n_step / totale_step) * 10000
 
-        Dialog_progressive_bar.Label1.Text = (em / 100) & "% - " & nome
+        Dialog_progressive_bar.Label1.Text = (percentuale / 100) & "% - " & nome
 
         ' The value must stay within the bar's Minimum and Maximum, so n_step must lie between
         ' 0 and totale_step.
