@@ -113,70 +113,70 @@ Module Module_Applicazioni
         End If
     End Sub
 
-    Public Sub sposta_origine_su(ByVal num_load)
+    Public Sub sposta_origine_su(ByVal num_origine)
         Dim num_carichi = Main.DataSet_archivio_carichi.Tables(0).Rows.Count
 
-        If num_load = -1 Then
+        If num_origine = -1 Then
 
-        ElseIf num_load = 0 Then
+        ElseIf num_origine = 0 Then
 
-        ElseIf num_load = -1 Then
+        ElseIf num_origine = -1 Then
 
         Else
 
             ' Each source is a column of the source table, so reordering a source swaps whole
             ' columns and leaves the load rows untouched.
-            sposta_colonna_elemento(num_load, num_load - 1, Main.DataSet_archivio_origine)
+            sposta_colonna_elemento(num_origine, num_origine - 1, Main.DataSet_archivio_origine)
             aggiorna_tabelle()
         End If
     End Sub
 
-    Public Sub sposta_origine_giu(ByVal num_load)
+    Public Sub sposta_origine_giu(ByVal num_origine)
         Dim num_origini = Main.DataSet_archivio_origine.Tables(0).Columns.Count
 
-        If num_load = -1 Then
+        If num_origine = -1 Then
 
-        ElseIf num_load = num_origini - 1 Then
+        ElseIf num_origine = num_origini - 1 Then
 
-        ElseIf num_load = -1 Then
+        ElseIf num_origine = -1 Then
 
         Else
-            sposta_colonna_elemento(num_load, num_load + 1, Main.DataSet_archivio_origine)
+            sposta_colonna_elemento(num_origine, num_origine + 1, Main.DataSet_archivio_origine)
             aggiorna_tabelle()
         End If
     End Sub
 
-    Public Sub sposta_gruppo_su(ByVal num_load)
+    Public Sub sposta_gruppo_su(ByVal num_gruppo)
         Dim num_gruppi = Main.DataSet_archivio_gruppi.Tables(0).Rows.Count
 
-        If num_load = -1 Then
+        If num_gruppo = -1 Then
 
-        ElseIf num_load = 0 Then
+        ElseIf num_gruppo = 0 Then
 
-        ElseIf num_load = -1 Then
+        ElseIf num_gruppo = -1 Then
 
         Else
 
-            sposta_colonna_elemento(num_load, num_load - 1, Main.DataSet_archivio_gruppi)
+            sposta_colonna_elemento(num_gruppo, num_gruppo - 1, Main.DataSet_archivio_gruppi)
             ' Groups are columns in the group table but rows in the analysis table, so both must
             ' move together to stay paired.
-            sposta_riga_elemento(num_load, num_load - 1, Main.DataSet_archivio_analisi)
+            sposta_riga_elemento(num_gruppo, num_gruppo - 1, Main.DataSet_archivio_analisi)
             aggiorna_tabelle()
         End If
     End Sub
 
-    Public Sub sposta_gruppo_giu(ByVal num_load)
+    Public Sub sposta_gruppo_giu(ByVal num_gruppo)
         Dim num_gruppi = Main.DataSet_archivio_gruppi.Tables(0).Columns.Count
 
-        If num_load = -1 Then
+        If num_gruppo = -1 Then
 
-        ElseIf num_load = num_gruppi - 1 Then
+        ElseIf num_gruppo = num_gruppi - 1 Then
 
-        ElseIf num_load = -1 Then
+        ElseIf num_gruppo = -1 Then
 
         Else
-            sposta_colonna_elemento(num_load, num_load + 1, Main.DataSet_archivio_gruppi)
-            sposta_riga_elemento(num_load, num_load + 1, Main.DataSet_archivio_analisi)
+            sposta_colonna_elemento(num_gruppo, num_gruppo + 1, Main.DataSet_archivio_gruppi)
+            sposta_riga_elemento(num_gruppo, num_gruppo + 1, Main.DataSet_archivio_analisi)
             aggiorna_tabelle()
         End If
     End Sub
@@ -232,7 +232,7 @@ Module Module_Applicazioni
     Public Sub add_vincoli_to_load()
         ' mette nella cella di ogni carico l'elenco dei carichi vincolati
         Dim num_carichi = Main.DataSet_archivio_carichi.Tables(0).Rows.Count
-        Dim tipo_menu As String
+        Dim nome As String
         ' The array is fresh on each call, so an unlinked load keeps Nothing. That compares equal
         ' to "" and is shown as "-".
         Dim vincoli(num_carichi) As String
@@ -243,12 +243,12 @@ Module Module_Applicazioni
                 If Main.DataSet_archivio_vincoli.Tables(0).Rows(i - 1)(j - 1) = "" Then
 
                 ElseIf Main.DataSet_archivio_vincoli.Tables(0).Rows(i - 1)(j - 1) = 1 Then
-                    tipo_menu = Main.DataSet_archivio_carichi.Tables(0).Rows(j - 1)(0)
-                    vincoli(i - 1) = vincoli(i - 1) + tipo_menu + ", "
+                    nome = Main.DataSet_archivio_carichi.Tables(0).Rows(j - 1)(0)
+                    vincoli(i - 1) = vincoli(i - 1) + nome + ", "
 
                 ElseIf Main.DataSet_archivio_vincoli.Tables(0).Rows(i - 1)(j - 1) = -1 Then
-                    tipo_menu = Main.DataSet_archivio_carichi.Tables(0).Rows(j - 1)(0)
-                    vincoli(i - 1) = vincoli(i - 1) + tipo_menu + ", "
+                    nome = Main.DataSet_archivio_carichi.Tables(0).Rows(j - 1)(0)
+                    vincoli(i - 1) = vincoli(i - 1) + nome + ", "
                 End If
 
             Next
@@ -267,7 +267,7 @@ Module Module_Applicazioni
     End Sub
     Public Sub aggiorna_tabella_origine()
         Dim num_carichi = Main.DataSet_archivio_carichi.Tables(0).Rows.Count
-        Dim tipo_menu As String
+        Dim nome As String
         Dim origine As String = ""
 
         Main.DataGridView_origine.Rows.Clear()
@@ -279,12 +279,12 @@ Module Module_Applicazioni
             Main.DataGridView_origine(1, i_colonna - 1).Value = Main.DataSet_archivio_origine.Tables(0).Rows(0)(i_colonna - 1) 'nome origine
             For j = 1 To num_carichi
                 If Main.DataSet_archivio_origine.Tables(0).Rows(j - 1 + 1)(i_colonna - 1) = 1 Then
-                    tipo_menu = Main.DataSet_archivio_carichi.Tables(0).Rows(j - 1)(0)
-                    origine = origine + tipo_menu + ", "
+                    nome = Main.DataSet_archivio_carichi.Tables(0).Rows(j - 1)(0)
+                    origine = origine + nome + ", "
 
                 End If
             Next
-            Main.DataGridView_origine(2, i_colonna - 1).Value = origine   'tipo afflusso
+            Main.DataGridView_origine(2, i_colonna - 1).Value = origine   'carichi dell'origine
             ' Cleared after each source so one source's list does not carry into the next.
             origine = ""
         Next
@@ -293,7 +293,7 @@ Module Module_Applicazioni
     End Sub
     Public Sub add_origine_to_load()
         Dim num_carichi = Main.DataSet_archivio_carichi.Tables(0).Rows.Count
-        Dim tipo_menu As String
+        Dim nome As String
         Dim num_origini = Main.DataSet_archivio_origine.Tables(0).Columns.Count
         Dim origini(num_carichi) As String
 
@@ -305,8 +305,8 @@ Module Module_Applicazioni
                 ' Load i's flags are in row i, after the name row. Reading across the columns
                 ' gives its sources.
                 If Main.DataSet_archivio_origine.Tables(0).Rows(i - 1 + 1)(j - 1) = 1 Then
-                    tipo_menu = Main.DataSet_archivio_origine.Tables(0).Rows(0)(j - 1)
-                    origini(i - 1) = origini(i - 1) + tipo_menu + ", "
+                    nome = Main.DataSet_archivio_origine.Tables(0).Rows(0)(j - 1)
+                    origini(i - 1) = origini(i - 1) + nome + ", "
                 End If
 
             Next
@@ -327,7 +327,7 @@ Module Module_Applicazioni
     End Sub
     Public Sub aggiorna_tabella_gruppi()
         Dim num_carichi = Main.DataSet_archivio_carichi.Tables(0).Rows.Count
-        Dim tipo_menu As String
+        Dim nome As String
         Dim gruppo As String = ""
 
         Main.DataGridView_gruppi.Rows.Clear()
@@ -337,11 +337,11 @@ Module Module_Applicazioni
             Main.DataGridView_gruppi(1, i_colonna - 1).Value = Main.DataSet_archivio_gruppi.Tables(0).Rows(0)(i_colonna - 1) 'nome gruppi
             For j = 1 To num_carichi
                 If Main.DataSet_archivio_gruppi.Tables(0).Rows(j - 1 + 1)(i_colonna - 1) = 1 Then
-                    tipo_menu = Main.DataSet_archivio_carichi.Tables(0).Rows(j - 1)(0)
-                    gruppo = gruppo + tipo_menu + ", "
+                    nome = Main.DataSet_archivio_carichi.Tables(0).Rows(j - 1)(0)
+                    gruppo = gruppo + nome + ", "
                 End If
             Next
-            Main.DataGridView_gruppi(2, i_colonna - 1).Value = gruppo   'tipo afflusso
+            Main.DataGridView_gruppi(2, i_colonna - 1).Value = gruppo   'carichi del gruppo
             ' Cleared after each group so lists do not accumulate.
             gruppo = ""
         Next
@@ -349,7 +349,7 @@ Module Module_Applicazioni
     End Sub
     Public Sub add_gruppo_to_load()
         Dim num_carichi = Main.DataSet_archivio_carichi.Tables(0).Rows.Count
-        Dim tipo_menu As String
+        Dim nome As String
         Dim num_gruppi = Main.DataSet_archivio_gruppi.Tables(0).Columns.Count
         Dim gruppo(num_carichi) As String
 
@@ -360,8 +360,8 @@ Module Module_Applicazioni
             For j = 1 To num_gruppi
                 ' Load i's group flags are in row i, after the row of group names.
                 If Main.DataSet_archivio_gruppi.Tables(0).Rows(i - 1 + 1)(j - 1) = 1 Then
-                    tipo_menu = Main.DataSet_archivio_gruppi.Tables(0).Rows(0)(j - 1)
-                    gruppo(i - 1) = gruppo(i - 1) + tipo_menu + ", "
+                    nome = Main.DataSet_archivio_gruppi.Tables(0).Rows(0)(j - 1)
+                    gruppo(i - 1) = gruppo(i - 1) + nome + ", "
                 End If
 
             Next

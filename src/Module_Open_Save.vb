@@ -346,10 +346,10 @@ Module Module_Open_Save
         Dim j As Integer
         Dim k As Integer
         Dim letto As String
-        Dim coperto As String
+        Dim campo As String
         Dim dati(1000)
 
-        coperto = ""
+        campo = ""
         j = 0
         letto = ""
 
@@ -358,11 +358,11 @@ Module Module_Open_Save
         For i = 1 To maxdati
             letto = stringa(i - 1)
             If letto = "*" Then
-                dati(j) = coperto
+                dati(j) = campo
                 j = j + 1
-                coperto = ""
+                campo = ""
             Else
-                coperto = coperto & letto
+                campo = campo & letto
             End If
         Next
 
@@ -382,9 +382,9 @@ Module Module_Open_Save
         Dim p As Integer
         Dim letto As String
         Dim dati(100)
-        Dim coperto As String
+        Dim campo As String
 
-        coperto = ""
+        campo = ""
         j = 0
         letto = ""
 
@@ -393,11 +393,11 @@ Module Module_Open_Save
         For i = 1 To maxdati
             letto = stringa(i - 1)
             If letto = "*" Then
-                dati(j) = coperto
+                dati(j) = campo
                 j = j + 1
-                coperto = ""
+                campo = ""
             Else
-                coperto = coperto & letto
+                campo = campo & letto
             End If
         Next
 
@@ -419,10 +419,10 @@ Module Module_Open_Save
         Dim k As Integer
         Dim p As Integer
         Dim letto As String
-        Dim coperto As String
+        Dim campo As String
         Dim dati(100)
 
-        coperto = ""
+        campo = ""
         j = 0
         letto = ""
 
@@ -431,11 +431,11 @@ Module Module_Open_Save
         For i = 1 To maxdati
             letto = stringa(i - 1)
             If letto = "*" Then
-                dati(j) = coperto
+                dati(j) = campo
                 j = j + 1
-                coperto = ""
+                campo = ""
             Else
-                coperto = coperto & letto
+                campo = campo & letto
             End If
         Next
 
@@ -463,12 +463,12 @@ Module Module_Open_Save
         Dim maxdati As Integer
         Dim j As Integer
         Dim letto As String
-        Dim coperto As String
+        Dim campo As String
         Dim dati(100)
 
         Dim k As Integer, p As Integer
 
-        coperto = ""
+        campo = ""
         j = 0
         letto = ""
         maxdati = Len(stringa)
@@ -476,11 +476,11 @@ Module Module_Open_Save
         For i = 1 To maxdati
             letto = stringa(i - 1)
             If letto = "*" Then
-                dati(j) = coperto
+                dati(j) = campo
                 j = j + 1
-                coperto = ""
+                campo = ""
             Else
-                coperto = coperto & letto
+                campo = campo & letto
             End If
         Next
 
@@ -504,13 +504,13 @@ Module Module_Open_Save
         Dim maxdati As Integer
         Dim j As Integer
         Dim letto As String
-        Dim coperto As String
+        Dim campo As String
         Dim dati(100)
 
         Dim k As Integer
 
 
-        coperto = ""
+        campo = ""
         j = 0
         letto = ""
         maxdati = Len(stringa)
@@ -518,11 +518,11 @@ Module Module_Open_Save
         For i = 1 To maxdati
             letto = stringa(i - 1)
             If letto = "*" Then
-                dati(j) = coperto
+                dati(j) = campo
                 j = j + 1
-                coperto = ""
+                campo = ""
             Else
-                coperto = coperto & letto
+                campo = campo & letto
             End If
         Next
 
@@ -540,13 +540,13 @@ Module Module_Open_Save
         Dim maxdati As Integer
         Dim j As Integer
         Dim letto As String
-        Dim coperto As String
+        Dim campo As String
         Dim dati(1000)
 
         Dim k As Integer
 
 
-        coperto = ""
+        campo = ""
         j = 0
         letto = ""
         maxdati = Len(stringa)
@@ -554,11 +554,11 @@ Module Module_Open_Save
         For i = 1 To maxdati
             letto = stringa(i - 1)
             If letto = "*" Then
-                dati(j) = coperto
+                dati(j) = campo
                 j = j + 1
-                coperto = ""
+                campo = ""
             Else
-                coperto = coperto & letto
+                campo = campo & letto
             End If
         Next
 
@@ -579,10 +579,10 @@ Module Module_Open_Save
         Dim fine_marcatore As Integer
         Dim j As Integer
         Dim letto As String
-        Dim coperto As String
+        Dim testo As String
         Dim dati(1000)
 
-        coperto = ""
+        testo = ""
         letto = ""
         maxdati = Len(stringa)
         ' Only the first Len - 7 characters are scanned for the 8-character "$vbCrLf$" marker. The
@@ -601,7 +601,7 @@ Module Module_Open_Save
                                 If stringa(i - 1 + 5) = "L" Then
                                     If stringa(i - 1 + 6) = "f" Then
                                         If stringa(i - 1 + 7) = "$" Then
-                                            coperto = coperto & vbCrLf
+                                            testo = testo & vbCrLf
                                             ' Together with the loop's own step this moves past
                                             ' the whole marker.
                                             i = i + 7
@@ -614,7 +614,7 @@ Module Module_Open_Save
                     End If
                 End If
             Else
-                coperto = coperto & letto
+                testo = testo & letto
             End If
         Next
 
@@ -626,11 +626,11 @@ Module Module_Open_Save
 
         For i = Math.Max(maxdati - j, fine_marcatore + 1) To maxdati
             letto = stringa(i - 1)
-            coperto = coperto & letto
+            testo = testo & letto
         Next
 
 
-        testo_multilinea = coperto
+        testo_multilinea = testo
 
     End Function
     Function Lavoro_Nuovo() As Boolean

@@ -271,7 +271,7 @@ Public Class def_gruppi
 
         Dim nomecarico As String            'VALUE[string]: Variabile stringa ad uso contenitore temporaneo
         Dim nomegruppo As String            'INPUT[string]: Variabile stringa contenente il nome del gruppo in esame
-        Dim lunghezza_string As Integer     'VALUE[int]: Lunghezza della stringa in esame
+        Dim ncarichi As Integer             'VALUE: Variabile conentente il numero di carichi definiti nel programma
         Dim i As Integer, j As Integer      'COUNT: Contatori ad uso ciclico
 
         If modifica = 0 Then
@@ -298,9 +298,9 @@ Public Class def_gruppi
         ' load.
         Main.DataSet_archivio_gruppi.Tables(0).Rows(0)(ngruppo) = nomegruppo
 
-        lunghezza_string = Main.DataSet_archivio_carichi.Tables(0).Rows.Count
+        ncarichi = Main.DataSet_archivio_carichi.Tables(0).Rows.Count
 
-        For i = 1 To lunghezza_string
+        For i = 1 To ncarichi
             Main.DataSet_archivio_gruppi.Tables(0).Rows(i)(ngruppo) = listacarichi(i - 1, 0)
             Main.DataSet_archivio_gruppi.Tables(1).Rows(i)(ngruppo) = listacarichi(i - 1, 1)
             ' A stored coefficient of 0 always stores membership 0 as well, matching what the
@@ -312,7 +312,7 @@ Public Class def_gruppi
 
         nomecarico = ""
 
-        For i = 1 To lunghezza_string
+        For i = 1 To ncarichi
             If listacarichi(i - 1, 0) = 1 Then
                 Dim aa As String
                 aa = Main.DataSet_archivio_carichi.Tables(0).Rows(i - 1).Item(0)
