@@ -33,12 +33,12 @@ Partial Public Class Main
         Dim index1, n_row_c, n_row_o, n_col_g As Integer
         Dim testo As String = ""
 
-        ' With no load or no current row nothing is removed, but the jump still reaches meno_one,
-        ' so the tables and the combination count are recomputed.
+        ' With no load or no current row nothing is removed, but the jump still reaches
+        ' aggiornamento, so the tables and the combination count are recomputed.
         If DataGridView_carichi.Rows.Count = 0 Then
-            GoTo meno_one
+            GoTo aggiornamento
         ElseIf DataGridView_carichi.CurrentRow.Index = -1 Then
-            GoTo meno_one
+            GoTo aggiornamento
         End If
 
         ' The position must be read before the grid row is removed, since CurrentRow points at
@@ -83,7 +83,7 @@ Partial Public Class Main
                 ' Leaving right after the removal stops i from addressing columns that have just
                 ' shifted left. The jump also skips the renaming and the constraint grid rebuild
                 ' below, so at most one origin is dropped per deleted load.
-                GoTo meno_one
+                GoTo aggiornamento
             End If
             testo = ""
 
@@ -139,7 +139,7 @@ Partial Public Class Main
             Next i
         End If
 
-meno_one:
+aggiornamento:
 
         ' Runs on every path, including the early exits.
         aggiorna_tabelle()
@@ -489,14 +489,14 @@ residuo:
 
     Private Sub ToolStripButton8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton8.Click
 
-        ' Groups are columns of the first group table, so zero columns means no groups. tico_comb
-        ' runs only after the modal dialog closes, with 0 after the index table, 1 after the
-        ' symbols table and 2 after the values table.
+        ' Groups are columns of the first group table, so zero columns means no groups.
+        ' imposta_tipo_combinazioni runs only after the modal dialog closes, with 0 after the index
+        ' table, 1 after the symbols table and 2 after the values table.
         If DataSet_archivio_gruppi.Tables(0).Columns.Count > 0 Then
             Dialog_Combinazioni.Close()
             Tabella_base_combinazione()
             Dialog_Combinazioni.ShowDialog()
-            tico_comb(0)
+            imposta_tipo_combinazioni(0)
         Else
             MsgBox("Nessun gruppo definito", , "Error")
             Exit Sub
@@ -511,7 +511,7 @@ residuo:
             Dialog_Combinazioni.Close()
             Tabella_base_combinazione()
             Dialog_Combinazioni.ShowDialog()
-            tico_comb(0)
+            imposta_tipo_combinazioni(0)
         Else
             MsgBox("Nessun gruppo definito", , "Error")
             Exit Sub
@@ -523,7 +523,7 @@ residuo:
             Dialog_Combinazioni.Close()
             Tabella_simboli_combinazione()
             Dialog_Combinazioni.ShowDialog()
-            tico_comb(1)
+            imposta_tipo_combinazioni(1)
         Else
             MsgBox("Nessun gruppo definito", , "Error")
             Exit Sub
@@ -536,7 +536,7 @@ residuo:
             Dialog_Combinazioni.Close()
             Tabella_simboli_combinazione()
             Dialog_Combinazioni.ShowDialog()
-            tico_comb(1)
+            imposta_tipo_combinazioni(1)
         Else
             MsgBox("Nessun gruppo definito", , "Error")
             Exit Sub
@@ -548,7 +548,7 @@ residuo:
             Dialog_Combinazioni.Close()
             Module_COMB.Tabella_valori_combinazione()
             Dialog_Combinazioni.ShowDialog()
-            tico_comb(2)
+            imposta_tipo_combinazioni(2)
         Else
             MsgBox("Nessun gruppo definito", , "Error")
             Exit Sub
@@ -561,7 +561,7 @@ residuo:
             Dialog_Combinazioni.Close()
             Module_COMB.Tabella_valori_combinazione()
             Dialog_Combinazioni.ShowDialog()
-            tico_comb(2)
+            imposta_tipo_combinazioni(2)
         Else
             MsgBox("Nessun gruppo definito", , "Error")
             Exit Sub

@@ -386,7 +386,7 @@ Module Module_COMB
                 griglia.Rows.Add(riga)
             Next
         Next
-        tico_comb(tipo)
+        imposta_tipo_combinazioni(tipo)
     End Sub
 
     Public Sub Tabella_base_combinazione()

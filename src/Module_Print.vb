@@ -964,26 +964,26 @@ Module Module_Print
         Dim font2 As New Font("Microsoft Sans Serif", 9, FontStyle.Italic)
         Dim font3 As New Font("Symbol", 9, FontStyle.Italic)
         Dim font4 As New Font("Microsoft Sans Serif", 9, FontStyle.Regular)
-        Dim datiqc As String
+        Dim titolo As String
 
         'stampa il titolo
         If n_pag = 0 Then
 
             'se non ci sono dati a inizio pagina scrive SENZA TITOLO
             If Main.DataSet_archivio_dati.Tables(0).Rows.Count = 0 Then
-                datiqc = "Senza Titolo"
+                titolo = "Senza Titolo"
             Else
                 ' Column 5 of the first data row supplies the title, shown only on the first page.
                 ' A missing or empty title prints "Senza Titolo".
                 If Main.DataSet_archivio_dati.Tables(0).Rows(0).Item(5) = "" Then
-                    datiqc = "Senza Titolo"
+                    titolo = "Senza Titolo"
                 Else
-                    datiqc = Main.DataSet_archivio_dati.Tables(0).Rows(0).Item(5)
+                    titolo = Main.DataSet_archivio_dati.Tables(0).Rows(0).Item(5)
                 End If
 
             End If
 
-            e.Graphics.DrawString(datiqc, font1, Brushes.Black, coord_x, coord_y)
+            e.Graphics.DrawString(titolo, font1, Brushes.Black, coord_x, coord_y)
             coord_y += 25
 
         End If
@@ -1192,10 +1192,10 @@ Module Module_Print
     End Sub
 
     'imposta il tipo di combinazioni da stampare
-    Public Sub tico_comb(indice As Integer)
+    Public Sub imposta_tipo_combinazioni(tipo As Integer)
         ' Stored at module level and read by stampa_combinazioni on every page, so it must be set
         ' before printing starts.
-        tipo_combinazioni = indice
+        tipo_combinazioni = tipo
     End Sub
 
     ' stampa tabella combinazioni carichi
@@ -1447,7 +1447,7 @@ Module Module_Print
         Dim font2 As New Font("Microsoft Sans Serif", 9, FontStyle.Italic)
         Dim font3 As New Font("Symbol", 9, FontStyle.Italic)
         Dim font4 As New Font("Microsoft Sans Serif", 9, FontStyle.Regular)
-        Dim datiqc As String
+        Dim titolo As String
         Dim numero_tabelle_comb As Integer
         Dim nome_tab As Object
 
@@ -1455,17 +1455,17 @@ Module Module_Print
         'se non ci sono dati a inizio pagina scrive SENZA TITOLO
         If n_pag = 0 Then
             If Main.DataSet_archivio_dati.Tables(0).Rows.Count = 0 Then
-                datiqc = "Senza Titolo"
+                titolo = "Senza Titolo"
             Else
                 If Main.DataSet_archivio_dati.Tables(0).Rows(0).Item(5) = "" Then
-                    datiqc = "Senza Titolo"
+                    titolo = "Senza Titolo"
                 Else
-                    datiqc = Main.DataSet_archivio_dati.Tables(0).Rows(0).Item(5)
+                    titolo = Main.DataSet_archivio_dati.Tables(0).Rows(0).Item(5)
 
                 End If
             End If
 
-            e.Graphics.DrawString(datiqc, font1, Brushes.Black, coord_x, coord_y)
+            e.Graphics.DrawString(titolo, font1, Brushes.Black, coord_x, coord_y)
             coord_y += 25
         End If
 
@@ -1480,7 +1480,7 @@ Module Module_Print
         nome_tab = Dialog_Combinazioni.TabControl1.SelectedTab.Text
 
         ' tipo_combinazioni indexes tip_comb, so it is expected to be 0, 1 or 2 as set through
-        ' tico_comb.
+        ' imposta_tipo_combinazioni.
         e.Graphics.DrawString(tip_comb(tipo_combinazioni) + " - " + nome_tab, font1, Brushes.Black, coord_x, coord_y)
         coord_y += 25
 

@@ -16,12 +16,12 @@ Public Class def_Load
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' Nothing is written unless every check passes; on failure the dialog stays open with the
         ' user's input.
-        If Verifica_valori_aload() = 0 Then
+        If Verifica_valori_carico() = 0 Then
             Exit Sub
         End If
 
         ' The load must be stored before Numero_combinazioni runs, so that the count includes it.
-        Add_Load()
+        Add_carico()
         Module_COMB.Numero_combinazioni()
 
         Me.Close()
@@ -82,7 +82,7 @@ Public Class def_Load
     ''' Returns 1 when the input can be saved and 0 otherwise. It also writes 0 into empty
     ''' coefficient boxes, so a blank box is saved as zero.
     ''' </summary>
-    Public Function Verifica_valori_aload()
+    Public Function Verifica_valori_carico()
         Dim name_l As String
         Dim EQU0, EQU1, GEO0, GEO1, PSI0, PSI1, PSI2 As Object
         Dim STR1, STR0 As Object
@@ -103,7 +103,7 @@ Public Class def_Load
         azione = ComboBox_tipo_azione.SelectedIndex
 
 
-        ' Blank boxes become "0" in the control itself, so Add_Load later stores 0 rather than an
+        ' Blank boxes become "0" in the control itself, so Add_carico later stores 0 rather than an
         ' empty string.
         If TextBox_EQU0.Text = "" Then
             TextBox_EQU0.Text = 0
@@ -143,7 +143,7 @@ Public Class def_Load
         PSI1 = TextBox_PSI1.Text
         PSI2 = TextBox_PSI2.Text
 
-        Verifica_valori_aload = 1
+        Verifica_valori_carico = 1
 
         'leggi nome carico
         name_l = TextBox_nome_carico.Text
@@ -151,7 +151,7 @@ Public Class def_Load
             MsgBox("Nome del carico assente")
             ' Multiplying by zero keeps any failure while the later checks still run. The user
             ' sees every message at once, and the result is 1 only if all checks pass.
-            Verifica_valori_aload = 0 * Verifica_valori_aload
+            Verifica_valori_carico = 0 * Verifica_valori_carico
         End If
 
         ncarichi = Main.DataGridView_carichi.RowCount
@@ -162,69 +162,69 @@ Public Class def_Load
                 ' which must match the row count of the loads table.
                 If TextBox_nome_carico.Text = Main.DataSet_archivio_carichi.Tables(0).Rows(t - 1).Item(0) Then
                     MsgBox("Nome del carico esistente")
-                    Verifica_valori_aload = 0 * Verifica_valori_aload
+                    Verifica_valori_carico = 0 * Verifica_valori_carico
                 End If
             Next
         ElseIf modifica = 1 Then
             ' An unchanged name skips the duplicate scan. Otherwise the load would match its own
             ' row and could never be saved in edit mode.
             If nome = TextBox_nome_carico.Text Then
-                GoTo ciao
+                GoTo verifica_coefficienti
             End If
             For t = 1 To ncarichi
                 If TextBox_nome_carico.Text = Main.DataSet_archivio_carichi.Tables(0).Rows(t - 1).Item(0) Then
                     MsgBox("Nome del carico esistente")
-                    Verifica_valori_aload = 0 * Verifica_valori_aload
+                    Verifica_valori_carico = 0 * Verifica_valori_carico
                 End If
             Next
         End If
-ciao:
+verifica_coefficienti:
 
         If IsNumeric(EQU0) Then
         Else
             MsgBox("Coefficiente EQU - favorevole errato")
-            Verifica_valori_aload = 0 * Verifica_valori_aload
+            Verifica_valori_carico = 0 * Verifica_valori_carico
         End If
 
         If IsNumeric(EQU1) Then
         Else
             MsgBox("Coefficiente EQU - sfavorevole errato")
-            Verifica_valori_aload = 0 * Verifica_valori_aload
+            Verifica_valori_carico = 0 * Verifica_valori_carico
         End If
         If IsNumeric(STR0) Then
         Else
             MsgBox("Coefficiente STR - favorevole errato")
-            Verifica_valori_aload = 0 * Verifica_valori_aload
+            Verifica_valori_carico = 0 * Verifica_valori_carico
         End If
         If IsNumeric(STR1) Then
         Else
             MsgBox("Coefficiente STR - sfavorevole errato")
-            Verifica_valori_aload = 0 * Verifica_valori_aload
+            Verifica_valori_carico = 0 * Verifica_valori_carico
         End If
         If IsNumeric(GEO0) Then
         Else
             MsgBox("Coefficiente GEO - favorevole errato")
-            Verifica_valori_aload = 0 * Verifica_valori_aload
+            Verifica_valori_carico = 0 * Verifica_valori_carico
         End If
         If IsNumeric(GEO1) Then
         Else
             MsgBox("Coefficiente GEO - sfavorevole errato")
-            Verifica_valori_aload = 0 * Verifica_valori_aload
+            Verifica_valori_carico = 0 * Verifica_valori_carico
         End If
         If IsNumeric(PSI0) Then
         Else
             MsgBox("Coefficiente ψ0 errato")
-            Verifica_valori_aload = 0 * Verifica_valori_aload
+            Verifica_valori_carico = 0 * Verifica_valori_carico
         End If
         If IsNumeric(PSI1) Then
         Else
             MsgBox("Coefficiente ψ1 errato")
-            Verifica_valori_aload = 0 * Verifica_valori_aload
+            Verifica_valori_carico = 0 * Verifica_valori_carico
         End If
         If IsNumeric(PSI2) Then
         Else
             MsgBox("Coefficiente ψ2 errato")
-            Verifica_valori_aload = 0 * Verifica_valori_aload
+            Verifica_valori_carico = 0 * Verifica_valori_carico
         End If
 
 
@@ -239,7 +239,7 @@ ciao:
             ' the message appears only once.
             If n.Chars(u - 1) = "*" Then
                 MsgBox("Non è possibile utilizzare il simbolo * nel nome del carico", , "Errore")
-                Verifica_valori_aload = 0 * Verifica_valori_aload
+                Verifica_valori_carico = 0 * Verifica_valori_carico
                 Exit For
             End If
         Next
@@ -304,7 +304,7 @@ ciao:
     End Sub
 
     '*******************SEZIONE CARICO****************************'
-    Public Sub Add_Load()
+    Public Sub Add_carico()
 
         '*************************************************************"
         altre_matrici()
@@ -443,7 +443,7 @@ ciao:
 
     'apertura carico per modifica
     Public Sub load_load(ByVal n_load)
-        ' n_load is the 1-based load number. nomecaricato keeps the stored name so that Add_Load
+        ' n_load is the 1-based load number. nomecaricato keeps the stored name so that Add_carico
         ' can tell whether the load was renamed.
         ncarico = n_load
         modifica = 1
@@ -531,7 +531,7 @@ ciao:
             CheckBox_accidentale_SLE_11.Checked = True
         End If
 
-        ' nome lets Verifica_valori_aload skip the duplicate check when the name is unchanged.
+        ' nome lets Verifica_valori_carico skip the duplicate check when the name is unchanged.
         nome = Main.DataSet_archivio_carichi.Tables(0).Rows(n_Load - 1).Item(0)
 
     End Sub
@@ -1072,12 +1072,12 @@ ciao:
     ''' <summary>
     ''' Returns a two-element string array holding the structure and action texts. Setting the
     ''' indices fires the combo handlers, so the coefficient boxes and the tipo_carico field are
-    ''' reset as a side effect. The local tipo_carico array hides that field.
+    ''' reset as a side effect.
     ''' </summary>
     Public Function menu_tipo_carico(ByVal struttura, ByVal azione)
         'tipo_permanente
         Dim tabella As Object
-        Dim tipo_carico(2) As String
+        Dim testi(2) As String
         Dim attributi(4) As String
         attributi(0) = "Azioni generali e sugli edifici"
         attributi(1) = "Azioni sui ponti stradali"
@@ -1087,10 +1087,10 @@ ciao:
         ComboBox_tipo_struttura.SelectedIndex = struttura
         ComboBox_tipo_azione.SelectedIndex = azione
 
-        tipo_carico(0) = ComboBox_tipo_struttura.SelectedItem
-        tipo_carico(1) = ComboBox_tipo_azione.SelectedItem
+        testi(0) = ComboBox_tipo_struttura.SelectedItem
+        testi(1) = ComboBox_tipo_azione.SelectedItem
 
-        tabella = tipo_carico
+        tabella = testi
 
         menu_tipo_carico = tabella
     End Function
