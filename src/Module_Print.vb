@@ -113,10 +113,9 @@ Module Module_Print
     Public Sub print_tabella_carichi(e As Drawing.Printing.PrintPageEventArgs, ByVal PosY_iniziale As Integer)
 
 
-        Dim x0, larghezza_totale As Integer
+        Dim larghezza_totale As Integer
 
         'rappresenta gli estremi della tabella
-        x0 = e.MarginBounds.Left
         larghezza_totale = e.MarginBounds.Right - e.MarginBounds.Left
 
         'calcola la larghezza delle colonne
@@ -159,7 +158,6 @@ Module Module_Print
         Dim j As Integer
         Dim altezza_titolo As Integer
         Dim altezza(7) As Integer
-        Dim larghezza_max As Integer
         Dim x0 As Integer
 
         x0 = e.MarginBounds.Left
@@ -204,11 +202,8 @@ Module Module_Print
 
 
         Dim f As New Font("Microsoft Sans Serif", 6, FontStyle.Regular)
-        Dim data As Integer
-        Dim dimensione(2) As Integer
         Dim sf As StringFormat
         Dim j As Integer
-        Dim nc As Integer
         Dim x0 As Integer
 
         Dim righe_totali As Integer = Main.DataSet_archivio_carichi.Tables(0).Rows.Count
@@ -281,10 +276,9 @@ Module Module_Print
     Public Sub print_tabella_origini(e As Drawing.Printing.PrintPageEventArgs, ByVal PosY_iniziale As Integer)
 
 
-        Dim x0, larghezza_totale As Integer
+        Dim larghezza_totale As Integer
 
         'rappresenta gli estremi della tabella
-        x0 = e.MarginBounds.Left
         larghezza_totale = e.MarginBounds.Right - e.MarginBounds.Left
 
         'calcola la larghezza delle colonne
@@ -317,7 +311,6 @@ Module Module_Print
         Dim j As Integer
         Dim altezza_titolo As Integer
         Dim altezza(3) As Integer
-        Dim larghezza_max As Integer
         Dim x0 As Integer
 
         x0 = e.MarginBounds.Left
@@ -357,11 +350,8 @@ Module Module_Print
     Public Sub print_tabella_origini_righe(e As Drawing.Printing.PrintPageEventArgs, ByVal larghezza_celle() As Integer, ByVal prima_riga As Integer)
 
         Dim f As New Font("Microsoft Sans Serif", 6, FontStyle.Regular)
-        Dim data As Integer
-        Dim dimensione(2) As Integer
         Dim sf As StringFormat
         Dim j As Integer
-        Dim nc As Integer
         Dim x0 As Integer
 
         Dim righe_totali As Integer = Main.DataSet_archivio_origine.Tables(0).Columns.Count
@@ -422,10 +412,9 @@ Module Module_Print
     Public Sub print_tabella_gruppi(e As Drawing.Printing.PrintPageEventArgs, ByVal PosY_iniziale As Integer)
 
 
-        Dim x0, larghezza_totale As Integer
+        Dim larghezza_totale As Integer
 
         'rappresenta gli estremi della tabella
-        x0 = e.MarginBounds.Left
         larghezza_totale = e.MarginBounds.Right - e.MarginBounds.Left
 
         'calcola la larghezza delle colonne
@@ -454,7 +443,6 @@ Module Module_Print
         Dim sf As StringFormat
         Dim altezza_titolo As Integer
         Dim altezza(3) As Integer
-        Dim larghezza_max As Integer
         Dim x0 As Integer
 
         x0 = e.MarginBounds.Left
@@ -494,10 +482,7 @@ Module Module_Print
     Public Sub print_tabella_gruppi_righe(e As Drawing.Printing.PrintPageEventArgs, ByVal larghezza_celle() As Integer, ByVal prima_riga As Integer)
 
         Dim f As New Font("Microsoft Sans Serif", 6, FontStyle.Regular)
-        Dim data As Integer
-        Dim dimensione(2) As Integer
         Dim sf As StringFormat
-        Dim nc As Integer
         Dim x0 As Integer
 
         Dim righe_totali As Integer = Main.DataSet_archivio_gruppi.Tables(0).Columns.Count
@@ -557,10 +542,9 @@ Module Module_Print
 
     Public Sub print_tabella_vincoli(e As Drawing.Printing.PrintPageEventArgs, ByVal PosY_iniziale As Integer)
 
-        Dim x0, larghezza_totale As Integer
+        Dim larghezza_totale As Integer
 
         'rappresenta gli estremi della tabella
-        x0 = e.MarginBounds.Left
         larghezza_totale = e.MarginBounds.Right - e.MarginBounds.Left
 
         'calcola la larghezza delle colonne
@@ -591,7 +575,6 @@ Module Module_Print
         Dim j As Integer
         Dim altezza_titolo As Integer
         Dim altezza(3) As Integer
-        Dim larghezza_max As Integer
         Dim x0 As Integer
 
         x0 = e.MarginBounds.Left
@@ -632,11 +615,8 @@ Module Module_Print
 
 
         Dim f As New Font("Microsoft Sans Serif", 6, FontStyle.Regular)
-        Dim data As Integer
-        Dim dimensione(2) As Integer
         Dim sf As StringFormat
         Dim j As Integer
-        Dim nc As Integer
         Dim x0 As Integer
 
         Dim righe_totali As Integer = Main.DataGridView_vincoli.RowCount
@@ -696,10 +676,9 @@ Module Module_Print
 
     Public Sub print_tabella_analisi(e As Drawing.Printing.PrintPageEventArgs, ByVal PosY_iniziale As Integer)
 
-        Dim x0, larghezza_totale As Integer
+        Dim larghezza_totale As Integer
 
         'rappresenta gli estremi della tabella
-        x0 = e.MarginBounds.Left
         larghezza_totale = e.MarginBounds.Right - e.MarginBounds.Left
 
         'calcola la larghezza delle colonne
@@ -736,7 +715,6 @@ Module Module_Print
         Dim j As Integer
         Dim altezza_titolo As Integer
         Dim altezza(9) As Integer
-        Dim larghezza_max As Integer
         Dim x0 As Integer
 
         x0 = e.MarginBounds.Left
@@ -777,11 +755,8 @@ Module Module_Print
 
 
         Dim f As New Font("Microsoft Sans Serif", 6, FontStyle.Regular)
-        Dim data As Integer
-        Dim dimensione(2) As Integer
         Dim sf As StringFormat
         Dim j As Integer
-        Dim nc As Integer
         Dim x0 As Integer
 
         Dim righe_totali As Integer = Dialog_Analisi.DataGridView_Analisi_Attive.RowCount
@@ -840,12 +815,6 @@ Module Module_Print
 
 
     Public Sub print_tabella_combinazioni(e As Drawing.Printing.PrintPageEventArgs, ByVal PosY_iniziale As Integer)
-
-        Dim x0 As Integer
-        Dim larghezza_totale As Integer
-
-        x0 = e.MarginBounds.Left
-        larghezza_totale = e.MarginBounds.Right - e.MarginBounds.Left
 
         ' The summary always has exactly 20 lines, and riga_combinazioni holds the last one
         ' printed.
@@ -962,8 +931,6 @@ Module Module_Print
 
         Dim font1 As New Font("Currier", 10, FontStyle.Regular)
         Dim font2 As New Font("Microsoft Sans Serif", 9, FontStyle.Italic)
-        Dim font3 As New Font("Symbol", 9, FontStyle.Italic)
-        Dim font4 As New Font("Microsoft Sans Serif", 9, FontStyle.Regular)
         Dim titolo As String
 
         'stampa il titolo
@@ -1201,10 +1168,9 @@ Module Module_Print
     ' stampa tabella combinazioni carichi
     Public Sub print_tabella_combinazioni_carichi(e As Drawing.Printing.PrintPageEventArgs, ByVal PosY_iniziale As Integer, ByVal prima_colonna As Integer, ByVal current_dgw As DataGridView)
 
-        Dim x0, larghezza_totale As Integer
+        Dim larghezza_totale As Integer
 
         'rappresenta gli estremi della tabella
-        x0 = e.MarginBounds.Left
         larghezza_totale = e.MarginBounds.Right - e.MarginBounds.Left
 
         'calcola la larghezza delle colonne
@@ -1247,7 +1213,6 @@ Module Module_Print
         Dim j As Integer
         Dim altezza_titolo As Integer
         Dim altezza(3 + n_max_col_per_pag) As Integer
-        Dim larghezza_max As Integer
         Dim x0 As Integer
         Dim fine_ciclo As Integer
 
@@ -1341,11 +1306,9 @@ Module Module_Print
                                                         ByVal prima_colonna As Integer, ByVal current_dgw As DataGridView)
         Dim f As New Font("Microsoft Sans Serif", 6, FontStyle.Regular)
         Dim fine_ciclo As Integer
-        Dim dimensione(2) As Integer
         Dim sf As StringFormat
         Dim j As Integer
         Dim k As Integer
-        Dim lu As Integer
         Dim x0 As Integer
 
         Dim altezza_celle(righe_tabella_combinazioni_carichi, 3 + n_max_col_per_pag) As Integer
@@ -1439,14 +1402,10 @@ Module Module_Print
     Public Sub stampa_combinazioni(e As Drawing.Printing.PrintPageEventArgs)
         coord_x = e.MarginBounds.Left + 10
         coord_y = e.MarginBounds.Top + 20
-        Dim indice_tabella As Integer
         'stampa la cornice
         cornice_stampa(Main.PrintDocument1, e, n_pag, "")
 
         Dim font1 As New Font("Currier", 10, FontStyle.Regular)
-        Dim font2 As New Font("Microsoft Sans Serif", 9, FontStyle.Italic)
-        Dim font3 As New Font("Symbol", 9, FontStyle.Italic)
-        Dim font4 As New Font("Microsoft Sans Serif", 9, FontStyle.Regular)
         Dim titolo As String
         Dim numero_tabelle_comb As Integer
         Dim nome_tab As Object
@@ -1472,7 +1431,6 @@ Module Module_Print
         'dati combinazioni e stampa titoli tabella 
 
         Dim tip_comb(3) As String
-        Dim tabcom As DataGridView
         tip_comb(0) = "Indici di combinazione"
         tip_comb(1) = "Combinazioni algebriche"
         tip_comb(2) = "Combinazioni numeriche"
