@@ -31,7 +31,6 @@ Public Class Dialog_Analisi
     '###########################################################################################################
     Sub carica_tabella()
         ' Group names are read from row 0 of the groups table, one column per group.
-        Dim n_colonne As Integer = Main.DataSet_archivio_gruppi.Tables(0).Columns.Count
         Me.DataGridView_Analisi_Attive.Rows.Clear()
         '##### Carico le celle
         For Rig = 1 To Main.DataSet_archivio_analisi.Tables(0).Rows.Count
@@ -59,7 +58,6 @@ Public Class Dialog_Analisi
     '
     '###########################################################################################################
     Sub aggiorna_analisi()
-        Dim n_colonne As Integer = Main.DataSet_archivio_gruppi.Tables(0).Columns.Count
         '##### Carico le celle
         For Rig = 1 To Main.DataSet_archivio_analisi.Tables(0).Rows.Count
             '#### Aggiorno i valori nelle colonne 
@@ -93,12 +91,7 @@ Public Class Dialog_Analisi
             '################################################################################################################
             ' Seleziono Excel
             '################################################################################################################
-            Dim Excel_Workbook As Excel.Workbook
             Dim Excel_WorkSheet As Excel.Worksheet
-            '################################################################################################################
-            ' Ora apro la tabella che voglio riempire(non è detto che questo sia indispensabile!)
-            '################################################################################################################
-            Excel_Workbook = ExcelApp.ActiveWorkbook
 
             '#### Elimino tutti i fogli tranne uno e lo aggiungo da capo serve solo per eliminare tutti i fogli possibili dentro exce senza errori
             Do Until ExcelApp.Worksheets.Count = 1
@@ -123,10 +116,8 @@ Public Class Dialog_Analisi
             End If
 
             '### DA QUI INIZIO A SCRIVERE NEL FOGLIO 1
-            Dim num_pagina As Integer = 1
-
             '#### Seleziono la pagina
-            ExcelApp.Worksheets.Item(num_pagina).Select()
+            ExcelApp.Worksheets.Item(1).Select()
             Excel_WorkSheet = ExcelApp.ActiveSheet
 
             Dialog_Export_Excel.excel_tabella_analisi(Excel_WorkSheet)

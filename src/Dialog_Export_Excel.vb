@@ -74,7 +74,6 @@ Public Class Dialog_Export_Excel
     Public Sub Salvaexcel()
         'esportazione in excel
         Dim foglio As Microsoft.Office.Interop.Excel.Worksheet
-        Dim cartella As Microsoft.Office.Interop.Excel.Workbook
 
         Dim controllo As Integer
         Dim percentuale As Integer
@@ -98,7 +97,6 @@ Public Class Dialog_Export_Excel
         If ExcelApp Is Nothing Then
             MsgBox("Excel non installato!!", MsgBoxStyle.OkOnly, "Errore")
         Else
-            cartella = ExcelApp.ActiveWorkbook
             'eliminazionde dei fogli inesistenti
             Do Until ExcelApp.Worksheets.Count = 1
                 ' Excel keeps at least one worksheet in a workbook, so deletion stops at one. That

@@ -336,7 +336,6 @@ Partial Public Class Dialog_Load
         If (newExcel Is Nothing) Then
             MsgBox("Excel non installato!!", , "Errore")
         Else
-            Dim newWorkBook As Excel.Workbook = newExcel.ActiveWorkbook
             Dim newWorkSheet As Excel.Worksheet
             ' Deletes sheets until one is left, then adds a sheet in front and deletes the old
             ' one, so the workbook ends with one fresh sheet in position 1.
@@ -359,10 +358,8 @@ Partial Public Class Dialog_Load
                 Next
             End If
             ' Il ciclo serve per fare in modo di avere sempre abbastanza fogli di lavoro
-            Dim indice As Integer
-            indice = 1
             ' The sheet is selected so that ActiveSheet returns it on the next line.
-            newExcel.Worksheets(indice).Select
+            newExcel.Worksheets(1).Select
             newWorkSheet = newExcel.ActiveSheet  'Selezione del foglio di lavoro attivo
             ' In questo punto assegneremo a newWorksheet il valore assegnato del foglio attivo
             Dialog_Export_Excel.excel_tabella_carichi(newWorkSheet)

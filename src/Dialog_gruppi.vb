@@ -74,7 +74,6 @@ Public Class Dialog_gruppi
 
 
         Dim oExcel As Excel.Application = Nothing
-        Dim oBook As Excel.Workbook
         Dim oSheet As Excel.Worksheet
         Dim n_fogli As Integer
 
@@ -92,8 +91,6 @@ Public Class Dialog_gruppi
             MsgBox("Excel non installato!!", , "Errore")
 
         Else
-
-            oBook = oExcel.ActiveWorkbook
 
             ' Excel refuses to delete a workbook's last sheet, so this stops at one.
             While (oExcel.Worksheets.Count <> 1)
@@ -116,10 +113,7 @@ Public Class Dialog_gruppi
                 Next
             End If
 
-            Dim aaa As Integer = 1
-
-
-            oExcel.Worksheets(aaa).Select()
+            oExcel.Worksheets(1).Select()
 
             oSheet = oExcel.ActiveSheet
 

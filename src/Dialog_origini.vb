@@ -17,7 +17,7 @@ Public Class Dialog_origini
 
     Public Sub carica_tabella()
 
-        Dim i, n_righe, n_colonne, contatore, k As Integer
+        Dim i, n_righe, n_colonne, k As Integer
         ' Row 0 of the origin table holds the origin names and each later row holds one load's
         ' marks, so the grid gets n_righe - 1 rows.
         n_righe = Main.DataSet_archivio_origine.Tables(0).Rows.Count
@@ -64,8 +64,7 @@ Public Class Dialog_origini
         ' Istanzio i fogli di Excel
         Dim ExcelApp As Microsoft.Office.Interop.Excel.Application = Nothing
         Dim xlsheet As Excel.Worksheet
-        Dim xlbook As Excel.Workbook
-        Dim kk, worksheet_number, worksheet_index As Integer
+        Dim kk, worksheet_number As Integer
 
         ' Without Excel the creation throws, and the check below finds nothing.
         Try
@@ -80,9 +79,6 @@ Public Class Dialog_origini
         If ExcelApp Is Nothing Then
             MsgBox("Excel non installato!!", , "Errore")
         Else
-
-            ' Creo la cartella di lavoro
-            xlbook = ExcelApp.ActiveWorkbook
 
             ' Elimino i fogli di lavoro aggiuntivi che dà di default
             Do While ExcelApp.Worksheets.Count <> 1
@@ -103,8 +99,7 @@ Public Class Dialog_origini
                     ExcelApp.Worksheets.Add()
                 Next
             End If
-            worksheet_index = 1
-            ExcelApp.Worksheets(worksheet_index).Select()
+            ExcelApp.Worksheets(1).Select()
 
             ' Il foglio è quello attivo
             xlsheet = DirectCast(ExcelApp.ActiveSheet, Microsoft.Office.Interop.Excel.Worksheet)

@@ -63,7 +63,6 @@ Public Class Dialog_vincoli
     Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
 
         Dim xlapp As Microsoft.Office.Interop.Excel.Application
-        Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook
         Dim xlWorkSheet As Microsoft.Office.Interop.Excel.Worksheet
         Dim nlavoro, i As Integer
 
@@ -80,9 +79,6 @@ Public Class Dialog_vincoli
         If xlapp Is Nothing Then
             MsgBox("Excel non installato!!", MsgBoxStyle.OkOnly, "Errore")
         Else
-
-            ' imposta definitivamente il workbook usato
-            xlWorkBook = xlapp.ActiveWorkbook
 
             ' Leaves exactly one sheet, so sheet 1 is the only target of the export.
             While xlapp.Worksheets.Count <> 1
@@ -101,8 +97,7 @@ Public Class Dialog_vincoli
             End If
 
             ' seleziona il foglio di lavoro n°1
-            i = 1
-            xlapp.Worksheets(i).Select()
+            xlapp.Worksheets(1).Select()
             xlWorkSheet = xlapp.ActiveSheet
 
             Dialog_Export_Excel.excel_tabella_vincoli(xlWorkSheet)

@@ -18,7 +18,7 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        Public ReadOnly Property ActiveWorkbook As Workbook
+        Private ReadOnly Property ActiveWorkbook As Workbook
             Get
                 Return libri.Attivo
             End Get
