@@ -30,7 +30,7 @@ Partial Public Class Main
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
-        Dim index1, n_row_c, n_row_o, n_col_g As Integer
+        Dim index1, n_row_c, n_row_o As Integer
         Dim testo As String = ""
 
         ' With no load or no current row nothing is removed, but the jump still reaches
@@ -66,7 +66,6 @@ Partial Public Class Main
         n_row_c = DataSet_archivio_carichi.Tables(0).Rows.Count
         ' Column 0 of the origin table holds the load name, so origins are columns 1 to Count-1.
         n_row_o = DataSet_archivio_origine.Tables(0).Columns.Count - 1
-        n_col_g = DataSet_archivio_gruppi.Tables(0).Columns.Count
         testo = ""
 
         ' An origin whose cells are empty for every remaining load has lost its last load, so it
@@ -678,8 +677,6 @@ residuo:
     Public Sub gestione_finestre()
 
         Dim height_window As Integer = Me.Size.Height
-        Dim height_tabella As Integer = TableLayoutPanel1.Height
-        Dim height_visibile As Integer = height_window - 101 - 114
         Dim height_finestra(4) As Integer
         Dim i As Integer
 

@@ -68,8 +68,6 @@ Module Module_Applicazioni
     End Sub
 
     Public Sub sposta_carico_su(ByVal num_load)
-        Dim num_carichi = Main.DataSet_archivio_carichi.Tables(0).Rows.Count
-
         If num_load = -1 Then
 
         ElseIf num_load = 0 Then
@@ -114,8 +112,6 @@ Module Module_Applicazioni
     End Sub
 
     Public Sub sposta_origine_su(ByVal num_origine)
-        Dim num_carichi = Main.DataSet_archivio_carichi.Tables(0).Rows.Count
-
         If num_origine = -1 Then
 
         ElseIf num_origine = 0 Then
@@ -147,8 +143,6 @@ Module Module_Applicazioni
     End Sub
 
     Public Sub sposta_gruppo_su(ByVal num_gruppo)
-        Dim num_gruppi = Main.DataSet_archivio_gruppi.Tables(0).Rows.Count
-
         If num_gruppo = -1 Then
 
         ElseIf num_gruppo = 0 Then

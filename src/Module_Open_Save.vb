@@ -580,7 +580,6 @@ Module Module_Open_Save
         Dim j As Integer
         Dim letto As String
         Dim testo As String
-        Dim dati(1000)
 
         testo = ""
         letto = ""

@@ -88,19 +88,6 @@ Public Class def_Load
         Dim STR1, STR0 As Object
         Dim n As String
         Dim ncarichi As Integer
-        Dim NAME_ex_l As String
-
-        'leggi nome carico
-        name_l = TextBox_nome_carico.Text
-
-        'leggi descrizione
-        NAME_ex_l = RichTextBox_descrizione.Text
-
-        'leggi tipo di struttura
-        Dim struttura, azione As Integer
-        struttura = ComboBox_tipo_struttura.SelectedIndex
-        'leggi tipo di azione
-        azione = ComboBox_tipo_azione.SelectedIndex
 
 
         ' Blank boxes become "0" in the control itself, so Add_carico later stores 0 rather than an
@@ -1076,13 +1063,7 @@ verifica_coefficienti:
     ''' </summary>
     Public Function menu_tipo_carico(ByVal struttura, ByVal azione)
         'tipo_permanente
-        Dim tabella As Object
         Dim testi(2) As String
-        Dim attributi(4) As String
-        attributi(0) = "Azioni generali e sugli edifici"
-        attributi(1) = "Azioni sui ponti stradali"
-        attributi(2) = "Azioni sui ponti ferroviari"
-        attributi(3) = "Azioni geotecniche"
         'seleziona immediatamente la struttura e l'azione
         ComboBox_tipo_struttura.SelectedIndex = struttura
         ComboBox_tipo_azione.SelectedIndex = azione
@@ -1090,9 +1071,7 @@ verifica_coefficienti:
         testi(0) = ComboBox_tipo_struttura.SelectedItem
         testi(1) = ComboBox_tipo_azione.SelectedItem
 
-        tabella = testi
-
-        menu_tipo_carico = tabella
+        menu_tipo_carico = testi
     End Function
 
 End Class

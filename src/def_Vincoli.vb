@@ -103,13 +103,9 @@ Public Class def_Vincoli
     ' Tasto di eliminazione vincoli
     Private Sub Button_delete_vincolo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_delete_vincolo.Click
 
-        Dim seleziona_riga As Integer
-
         ' Verifica se nella tabella ci sono vincoli
         If DataGridView_vincoli.Rows.Count = 0 Then Exit Sub
         If DataGridView_vincoli.CurrentRow.Index = -1 Then Exit Sub
-
-        seleziona_riga = DataGridView_vincoli.CurrentRow.Index
 
         DataGridView_vincoli.Rows.Remove(DataGridView_vincoli.CurrentRow)
 

@@ -182,10 +182,7 @@ Public Class def_gruppi
         ListBox2.Items.Clear()
         ListBox3.Items.Clear()
 
-        Dim ncarichi As Integer    'VALUE: Variabile conentente il numero di carichi definiti nel programma 
         Dim indice As Integer      'COUNT: Contatore per scorrere la lista dei carichi
-
-        ncarichi = Main.DataSet_archivio_carichi.Tables(0).Rows.Count
 
         ' The whole matrix is cleared, not just the rows of the current loads, so rows left from
         ' an earlier group cannot carry over.
@@ -314,11 +311,9 @@ Public Class def_gruppi
 
         For i = 1 To ncarichi
             If listacarichi(i - 1, 0) = 1 Then
-                Dim aa As String
-                aa = Main.DataSet_archivio_carichi.Tables(0).Rows(i - 1).Item(0)
                 ' Each included name is followed by ", ", so a group with loads A and B shows "A,
                 ' B, ".
-                nomecarico = nomecarico & aa & ", "
+                nomecarico = nomecarico & Main.DataSet_archivio_carichi.Tables(0).Rows(i - 1).Item(0) & ", "
             End If
         Next
 
