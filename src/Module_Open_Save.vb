@@ -64,7 +64,7 @@ Module Module_Open_Save
 
         saver.WriteLine("---Carichi:")
         For i = 1 To ncarichi
-            saver.Write(CStr(i) & "*")
+            saver.Write(i & "*")
             ' The 24 load columns, the 8 analysis columns and the 19 data fields are fixed counts
             ' that the readers repeat, so they must change together.
             For k = 1 To 24
@@ -77,7 +77,7 @@ Module Module_Open_Save
 
         saver.WriteLine("---Origine:")
         For j = 1 To norigini
-            saver.Write(CStr(j) & "*")
+            saver.Write(j & "*")
             saver.Write(Main.DataSet_archivio_origine.Tables(0).Rows(0)(j - 1) & "*")
             For i = 1 To ncarichi
                 saver.Write(Main.DataSet_archivio_origine.Tables(0).Rows(i)(j - 1) & "*")
@@ -89,7 +89,7 @@ Module Module_Open_Save
 
         saver.WriteLine("---Gruppi:")
         For j = 1 To ngruppi
-            saver.Write(CStr(j) & "*")
+            saver.Write(j & "*")
             saver.Write(Main.DataSet_archivio_gruppi.Tables(0).Rows(0)(j - 1) & "*")
             For i = 1 To ncarichi
                 ' Saved values come from Tables(1), while the header in row 0 comes from
@@ -105,7 +105,7 @@ Module Module_Open_Save
         ' Only one triangle of the symmetric constraint matrix is stored: file line i holds column
         ' i from row i down, so with 3 loads the lines carry 3, 2 and 1 values.
         For i = 1 To ncarichi
-            saver.Write(CStr(i) & "*")
+            saver.Write(i & "*")
             For j = i To ncarichi
                 saver.Write(Main.DataSet_archivio_vincoli.Tables(0).Rows(j - 1)(i - 1) & "*")
             Next
@@ -116,7 +116,7 @@ Module Module_Open_Save
 
         saver.WriteLine("---Analisi:")
         For i = 1 To Main.DataSet_archivio_analisi.Tables(0).Rows.Count
-            saver.Write(CStr(i) & "*")
+            saver.Write(i & "*")
             For j = 1 To 8
                 saver.Write(Main.DataSet_archivio_analisi.Tables(0).Rows(i - 1)(j - 1) & "*")
             Next
@@ -127,7 +127,7 @@ Module Module_Open_Save
 
         saver.WriteLine("---Dati:")
         For i = 1 To 19
-            saver.Write(CStr(i) & "*")
+            saver.Write(i & "*")
             ' An empty data table gets one blank row here so that Rows(0) exists; saving therefore
             ' can change the table.
             If Main.DataSet_archivio_dati.Tables(0).Rows.Count = 0 Then
@@ -567,7 +567,7 @@ Module Module_Open_Save
             Main.DataSet_archivio_dati.Tables(0).Rows.Add()
         End If
 
-        k = CInt(dati(0))
+        k = dati(0)
         Main.DataSet_archivio_dati.Tables(0).Rows(0)(k - 1) = dati(1)
 
     End Sub

@@ -65,10 +65,10 @@ Module Module_Print
         If filename <> "" Then
             ' The footer sits 15 px above the bottom margin, between the last row (kept 20 px
             ' clear) and the bottom line. The page number is shown 1-based.
-            e.Graphics.DrawString(Now & " - COMB 1.0 - " & filename & " - Pag." & CStr(pagina + 1), _
+            e.Graphics.DrawString(Now & " - COMB 1.0 - " & filename & " - Pag." & pagina + 1, _
                             f1, Brushes.Black, e.MarginBounds.Left + 6, e.MarginBounds.Bottom - 15)
         Else
-            e.Graphics.DrawString(Now & " - COMB 1.0 - Pag." & CStr(pagina + 1), _
+            e.Graphics.DrawString(Now & " - COMB 1.0 - Pag." & pagina + 1, _
                             f1, Brushes.Black, e.MarginBounds.Left + 6, e.MarginBounds.Bottom - 15)
         End If
         
