@@ -1,8 +1,5 @@
 Option Compare Text
-Imports Microsoft.Office.Core
 Imports Excel = Microsoft.Office.Interop.Excel
-Imports System.Math
-Imports System.Convert
 Public Class Dialog_origini
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
@@ -102,7 +99,7 @@ Public Class Dialog_origini
             ExcelApp.Worksheets(1).Select()
 
             ' Il foglio è quello attivo
-            xlsheet = DirectCast(ExcelApp.ActiveSheet, Microsoft.Office.Interop.Excel.Worksheet)
+            xlsheet = ExcelApp.ActiveSheet
             Call Dialog_Export_Excel.excel_tabella_origini(xlsheet)
 
             ExcelApp.DisplayAlerts = False
