@@ -1,8 +1,6 @@
 Option Compare Text
 Option Explicit On
-Imports System.IO
 Imports Microsoft.Office.Interop.Word
-Imports System.Runtime.InteropServices.Marshal
 
 Module Module_Export_Word
 
