@@ -105,12 +105,12 @@ Public Class Dialog_Analisi
             ExcelApp.Worksheets.Item(1).Delete()
 
             '### cioè devo impostare il numero di fogli che farò
-            Dim Foglio As Integer
-            Foglio = 1
-            ' With Foglio = 1 and one sheet, no sheets are added here. A larger Foglio adds the
+            Dim n_fogli As Integer
+            n_fogli = 1
+            ' With n_fogli = 1 and one sheet, no sheets are added here. A larger n_fogli adds the
             ' missing ones.
-            If ExcelApp.Worksheets.Count < Foglio Then
-                For k = 1 To (Foglio - ExcelApp.Worksheets.Count)
+            If ExcelApp.Worksheets.Count < n_fogli Then
+                For k = 1 To (n_fogli - ExcelApp.Worksheets.Count)
                     ExcelApp.Worksheets.Add()
                 Next
             End If

@@ -61,7 +61,7 @@ Public Class Dialog_origini
         ' Istanzio i fogli di Excel
         Dim ExcelApp As Microsoft.Office.Interop.Excel.Application = Nothing
         Dim xlsheet As Excel.Worksheet
-        Dim kk, worksheet_number As Integer
+        Dim kk, n_fogli As Integer
 
         ' Without Excel the creation throws, and the check below finds nothing.
         Try
@@ -89,10 +89,10 @@ Public Class Dialog_origini
             ExcelApp.Worksheets(1).Delete()
 
             ' Aggiungo un nuovo foglio di lavoro dopo l'ultimo e le assegno il nome
-            worksheet_number = 1
-            ' With worksheet_number at 1 and one sheet left, this adds nothing.
-            If ExcelApp.Worksheets.Count < worksheet_number Then
-                For kk = 1 To worksheet_number - ExcelApp.Worksheets.Count
+            n_fogli = 1
+            ' With n_fogli at 1 and one sheet left, this adds nothing.
+            If ExcelApp.Worksheets.Count < n_fogli Then
+                For kk = 1 To n_fogli - ExcelApp.Worksheets.Count
                     ExcelApp.Worksheets.Add()
                 Next
             End If

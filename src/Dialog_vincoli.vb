@@ -64,7 +64,7 @@ Public Class Dialog_vincoli
 
         Dim xlapp As Microsoft.Office.Interop.Excel.Application
         Dim xlWorkSheet As Microsoft.Office.Interop.Excel.Worksheet
-        Dim nlavoro, i As Integer
+        Dim n_fogli, i As Integer
 
         ' apre Excel e il workbook, imposta invisibile (se lo rendo visibile poi non funziona più sempre)
         ' Without Excel the creation throws, and the check below finds nothing.
@@ -89,9 +89,9 @@ Public Class Dialog_vincoli
             xlapp.Worksheets.Item(1).Delete()
 
             ' aggiunge un foglio di lavoro se ce ne sono meno di quelli necessari
-            nlavoro = 1
-            If xlapp.Worksheets.Count < nlavoro Then
-                For i = 1 To nlavoro - xlapp.Worksheets.Count
+            n_fogli = 1
+            If xlapp.Worksheets.Count < n_fogli Then
+                For i = 1 To n_fogli - xlapp.Worksheets.Count
                     xlapp.Worksheets.Add()
                 Next
             End If
