@@ -72,8 +72,6 @@ Module Module_Applicazioni
 
         ElseIf num_load = 0 Then
 
-        ElseIf num_load = -1 Then
-
         Else
             sposta_riga_elemento(num_load, num_load - 1, Main.DataSet_archivio_carichi)
             ' The source and group tables keep the names in row 0, so load k sits in row k+1.
@@ -97,8 +95,6 @@ Module Module_Applicazioni
 
         ElseIf num_load = num_carichi - 1 Then
 
-        ElseIf num_load = -1 Then
-
         Else
             sposta_riga_elemento(num_load, num_load + 1, Main.DataSet_archivio_carichi)
             ' The same one-row offset for the name row applies here. Moving load 3 down swaps rows
@@ -116,8 +112,6 @@ Module Module_Applicazioni
 
         ElseIf num_origine = 0 Then
 
-        ElseIf num_origine = -1 Then
-
         Else
 
             ' Each source is a column of the source table, so reordering a source swaps whole
@@ -134,8 +128,6 @@ Module Module_Applicazioni
 
         ElseIf num_origine = num_origini - 1 Then
 
-        ElseIf num_origine = -1 Then
-
         Else
             sposta_colonna_elemento(num_origine, num_origine + 1, Main.DataSet_archivio_origine)
             aggiorna_tabelle()
@@ -146,8 +138,6 @@ Module Module_Applicazioni
         If num_gruppo = -1 Then
 
         ElseIf num_gruppo = 0 Then
-
-        ElseIf num_gruppo = -1 Then
 
         Else
 
@@ -165,8 +155,6 @@ Module Module_Applicazioni
         If num_gruppo = -1 Then
 
         ElseIf num_gruppo = num_gruppi - 1 Then
-
-        ElseIf num_gruppo = -1 Then
 
         Else
             sposta_colonna_elemento(num_gruppo, num_gruppo + 1, Main.DataSet_archivio_gruppi)
