@@ -454,7 +454,7 @@ residuo:
         Dialog_vincoli.ShowDialog()
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
 
         If DataGridView_gruppi.Rows.Count = 0 Then
             MsgBox("Nessun gruppo definito", , "Errore")
@@ -466,15 +466,6 @@ residuo:
 
     End Sub
 
-    Private Sub ToolStripButton1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
-        If DataGridView_gruppi.Rows.Count = 0 Then
-            MsgBox("Nessun gruppo definito", , "Errore")
-            Exit Sub
-        End If
-
-        Dialog_Analisi.carica_tabella()
-        Dialog_Analisi.ShowDialog()
-    End Sub
     Private Sub AnalisiAttiveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AnalisiAttiveToolStripMenuItem.Click
         If DataGridView_gruppi.Rows.Count = 0 Then
             MsgBox("Nessun gruppo definito", , "Errore")
