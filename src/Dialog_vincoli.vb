@@ -13,13 +13,13 @@ Public Class Dialog_vincoli
     ''' </summary>
     Public Sub carica_tabella()
 
-        Dim len, i, riga As Integer
-        len = Main.DataSet_archivio_carichi.Tables(0).Rows.Count
+        Dim ncarichi, i, riga As Integer
+        ncarichi = Main.DataSet_archivio_carichi.Tables(0).Rows.Count
 
-        If len = 0 Then
+        If ncarichi = 0 Then
         Else
             'COL
-            DataGridView_vincoli.ColumnCount = len + 1
+            DataGridView_vincoli.ColumnCount = ncarichi + 1
             DataGridView_vincoli.Columns(0).Name = ""
             DataGridView_vincoli.Columns(0).SortMode = DataGridViewColumnSortMode.NotSortable
             DataGridView_vincoli.Columns(0).Width = 100
@@ -27,7 +27,7 @@ Public Class Dialog_vincoli
             ' Keeps the ID column in view while scrolling across many cases.
             DataGridView_vincoli.Columns(0).Frozen = True
             DataGridView_vincoli.Columns(0).ReadOnly = True
-            For i = 1 To len
+            For i = 1 To ncarichi
                 DataGridView_vincoli.Columns(i).Name = Main.DataSet_archivio_carichi.Tables(0).Rows(i - 1).Item(0)
                 ' Sorting is off because row k and column k must stay the same load case.
                 DataGridView_vincoli.Columns(i).SortMode = DataGridViewColumnSortMode.NotSortable
@@ -39,17 +39,17 @@ Public Class Dialog_vincoli
 
             'RIGHE
             DataGridView_vincoli.Rows.Clear()
-            For i = 1 To len
+            For i = 1 To ncarichi
                 DataGridView_vincoli.Rows.Add()
             Next
 
-            For i = 1 To len
+            For i = 1 To ncarichi
                 DataGridView_vincoli.Item(0, i - 1).Value = Main.DataSet_archivio_carichi.Tables(0).Rows(i - 1).Item(0) 'ID
             Next
 
             'VALORI
-            For riga = 1 To len
-                For i = 1 To len
+            For riga = 1 To ncarichi
+                For i = 1 To ncarichi
                     ' Row riga-1 and column i-1 of the constraint table must match archive rows in
                     ' the same order. For example, 3 cases need at least a 3x3 table.
                     DataGridView_vincoli.Item(i, riga - 1).Value = Main.DataSet_archivio_vincoli.Tables(0).Rows(riga - 1).Item(i - 1)
