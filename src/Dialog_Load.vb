@@ -23,7 +23,7 @@ Partial Public Class Dialog_Load
         carica_gamma_STR()
         carica_gamma_GEO()
         carica_psi()
-        carica_gamma_psi()
+        carica_gamma_SLE()
         Carica_tipo_combinazione()
 
     End Sub
@@ -271,8 +271,8 @@ Partial Public Class Dialog_Load
 
     End Sub
 
-    ' CARICA GAMMA PSI
-    Public Sub carica_gamma_psi()
+    ' CARICA GAMMA SLE
+    Public Sub carica_gamma_SLE()
 
         For i = 1 To ncarichi
             ' Item 23 must be 1 for any value to show. Item 22 codes 1, 2 and 3 map to "1", "0/1"
