@@ -89,7 +89,6 @@ Public Class def_Load
         Dim n As String
         Dim ncarichi As Integer
 
-
         ' Blank boxes become "0" in the control itself, so Add_carico later stores 0 rather than an
         ' empty string.
         If TextBox_EQU0.Text = "" Then
