@@ -28,7 +28,7 @@ Public Class Dialog_origini
         For i = 1 To n_colonne
             ' The origin table must have a row 0, since the headers are read from it.
             DataGridView_origini.Columns(i).Name = Main.DataSet_archivio_origine.Tables(0).Rows(0).Item(i - 1)
-            DataGridView_origini.Columns(i).SortMode = False
+            DataGridView_origini.Columns(i).SortMode = DataGridViewColumnSortMode.NotSortable
             DataGridView_origini.Columns(i).ReadOnly = True
             DataGridView_origini.Columns(i).Resizable = DataGridViewTriState.NotSet
             DataGridView_origini.Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
